@@ -3,7 +3,6 @@ Imports System.Drawing.Printing
 Imports System.IO
 Imports System.IO.FileStream
 Imports System.Runtime.InteropServices
-Imports System.Windows.Forms.DialogResult
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

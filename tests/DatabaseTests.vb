@@ -1,0 +1,141 @@
+''' <summary>The database and the windows that keep categories, suppliers, company info and options.</summary>
+<TestFixture>
+Public Class DatabaseTests
+    Inherits UiTest
+
+    Friend Shared Sub AddCategory(ByVal main As Form1, ByVal name As String)
+        main.MenuItem4.PerformClick()
+        Dim cats As Add_Categorys = Find(Of Add_Categorys)()
+        cats.tbCategory.Text = name
+        cats.btnAddNew.PerformClick()
+        cats.Close()
+    End Sub
+
+    Friend Shared Sub AddSupplier(ByVal main As Form1, ByVal name As String)
+        main.MenuItem5.PerformClick()
+        Dim sup As Add_Suppliers = Find(Of Add_Suppliers)()
+        sup.tbSupplier.Text = name
+        sup.btnAddNew.PerformClick()
+        sup.Close()
+    End Sub
+
+    <Test>
+    Public Sub StartCreatesTheDatabaseFoldersTitleAndStatusBar()
+        Dim main As Form1 = StartMain()
+        Assert.That(File.Exists(Path.Combine(Folder, "Data.mdb")))
+        Assert.That(Directory.Exists(Path.Combine(Folder, "Inventory Logs")))
+        Assert.That(Directory.Exists(Path.Combine(Folder, "Inventory Backup")))
+        Assert.That(main.Text, [Is].EqualTo("Oakdale's Inventory Bata1. Demo 100 Item Limit"))
+        Assert.That(main.StatusBarPanel1.Text, [Is].EqualTo("User: " & SystemInformation.UserName))
+        Assert.That(main.StatusBarPanel2.Text, Does.Match("^Time: \d\d:\d\d:\d\d:(AM|PM)$"))
+        Assert.That(main.tbIDCount.Text, [Is].EqualTo("0"))
+        Assert.That(main.AutoIN.Enabled And main.AutoOUT.Enabled)
+        main.load_Company()
+        Assert.That(main.Text, [Is].EqualTo("My Company Bata1"))
+    End Sub
+
+    <Test>
+    Public Sub LaterStartKeepsTheDatabase()
+        AddCategory(StartMain(), "Tools")
+        Dim again As Form1 = StartMain()
+        Assert.That(again.Category1.Items, [Is].EqualTo({"Tools"}))
+    End Sub
+
+    <Test>
+    Public Sub CategoryIsAddedPickedRenamedAndDeleted()
+        Dim main As Form1 = StartMain()
+        main.btnAddCategory.PerformClick()
+        Dim cats As Add_Categorys = Find(Of Add_Categorys)()
+        cats.tbCategory.Text = "Tools"
+        cats.btnAddNew.PerformClick()
+        cats.tbCategory.Text = "Paint"
+        cats.btnAddNew.PerformClick()
+        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Paint", "Tools"}))
+        cats.EmpNumber.SelectedItem = "Tools"
+        Assert.That(cats.tbCategory.Text, [Is].EqualTo("Tools"))
+        Assert.That(cats.tbdate.Text, [Is].EqualTo(Format(Now, "MM/dd/yyyy")))
+        cats.tbCategory.Text = "Hand Tools"
+        cats.btnUpdate.PerformClick()
+        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Hand Tools", "Paint"}))
+        main.btnRefreshCat.PerformClick()
+        Assert.That(main.Category1.Items, [Is].EqualTo({"Hand Tools", "Paint"}))
+        cats.EmpNumber.SelectedItem = "Paint"
+        cats.tbdelete.PerformClick()
+        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Hand Tools"}))
+        Assert.That(Shown, [Is].EqualTo({"Updates Saved 1", "Updates Saved 1", "Updates Saved 1", "EMP Deleted 1"}))
+    End Sub
+
+    <Test>
+    Public Sub DeletingWithNoCategoryPickedDeletesNothing()
+        AddCategory(StartMain(), "Tools")
+        Dim cats As Add_Categorys = Open(Of Add_Categorys)()
+        cats.tbdelete.PerformClick()
+        Assert.That(Shown.Last(), [Is].EqualTo("EMP Deleted 0"))
+        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Tools"}))
+    End Sub
+
+    <Test>
+    Public Sub SupplierIsAddedPickedUpdatedAndDeleted()
+        Dim main As Form1 = StartMain()
+        main.btnAddSupplier.PerformClick()
+        Dim sup As Add_Suppliers = Find(Of Add_Suppliers)()
+        Dim boxes As TextBox() = {sup.tbSupplier, sup.tbContact, sup.tbContactTitle, sup.tbAddress, sup.tbCity, sup.tbPostal, sup.tbState, sup.tbCountry, sup.tbPhone, sup.tbFax, sup.tbPayment, sup.tbEmail, sup.tbNotes}
+        For i As Integer = 0 To boxes.Length - 1
+            boxes(i).Text = "value" & i
+        Next
+        sup.btnAddNew.PerformClick()
+        Assert.That(boxes.All(Function(b) b.Text = ""))
+        sup.EmpNumber.SelectedItem = "value0"
+        Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, 13).Select(Function(i) "value" & i)))
+        sup.tbSupplier.Text = "Acme"
+        sup.tbCity.Text = "Springfield"
+        sup.btnUpdate.PerformClick()
+        sup.EmpNumber.SelectedItem = "Acme"
+        Assert.That(sup.tbCity.Text, [Is].EqualTo("Springfield"))
+        Assert.That(sup.tbNotes.Text, [Is].EqualTo("value12"))
+        main.btnRefreshSup.PerformClick()
+        Assert.That(main.Supplier1.Items, [Is].EqualTo({"Acme"}))
+        sup.tbdelete.PerformClick()
+        Assert.That(sup.EmpNumber.Items, [Is].Empty)
+        Assert.That(Shown, [Is].EqualTo({"Updates Saved 1", "Updates Saved 1", "EMP Deleted 1"}))
+    End Sub
+
+    <Test>
+    Public Sub CompanyInfoShowsTheRowAndTheDemoCannotSave()
+        Dim main As Form1 = StartMain()
+        main.btnCompanyInfo.PerformClick()
+        Dim info As Company_Info = Find(Of Company_Info)()
+        Assert.That(info.tbSupplier.Text, [Is].EqualTo("My Company"))
+        Assert.That(info.btnUpdate.Enabled, [Is].False)
+        Assert.That(info.Label2.Visible)
+    End Sub
+
+    <Test>
+    Public Sub OptionsShowAndSaveTheConfigFlags()
+        Dim main As Form1 = StartMain()
+        main.tbOptions.PerformClick()
+        Dim opts As Options = Find(Of Options)()
+        Assert.That(opts.AutoDetect.Checked, [Is].True)
+        Assert.That(opts.Startup.Checked, [Is].False)
+        opts.AutoDetect.Checked = False
+        opts.Startup.Checked = True
+        opts.Button2.PerformClick()
+        opts = Open(Of Options)()
+        Assert.That(opts.AutoDetect.Checked, [Is].False)
+        Assert.That(opts.Startup.Checked, [Is].True)
+        Dim again As Form1 = StartMain()
+        Assert.That(again.AutoIN.Enabled Or again.AutoOUT.Enabled, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub ViewCategorysShowsTheRowsAndTheirCount()
+        Dim main As Form1 = StartMain()
+        AddCategory(main, "Tools")
+        AddCategory(main, "Paint")
+        main.btnViewCat.PerformClick()
+        Dim view As View_Categorys = Find(Of View_Categorys)()
+        Assert.That(view.DataGrid1.CaptionText, [Is].EqualTo("Row Count = 2"))
+        Dim rows As DataView = view.DataGrid1.DataSource
+        Assert.That(rows.Cast(Of DataRowView)().Select(Function(r) r("Category")), [Is].EqualTo({"Paint", "Tools"}))
+    End Sub
+End Class

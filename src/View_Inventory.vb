@@ -11,7 +11,6 @@ Public Class View_Inventory
     Public Sub New()
         MyBase.New()
         DataGrid1.Dock = DockStyle.Fill
-        DataGrid1.ReadOnly = True
         Button1.Dock = DockStyle.Bottom
         Button1.Text = "Close"
         Controls.Add(DataGrid1)

@@ -22,7 +22,6 @@ Namespace Global.CrystalDecisions.Windows.Forms
 
         Public Sub New()
             grid.Dock = DockStyle.Fill
-            grid.ReadOnly = True
             Controls.Add(grid)
         End Sub
 

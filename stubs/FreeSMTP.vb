@@ -70,7 +70,9 @@ Namespace Global.Quiksoft.FreeSMTP
                 mail.Subject = message.Subject
                 For Each part As KeyValuePair(Of String, BodyPartFormat) In message.BodyParts
                     Dim mediaType As String = If(part.Value = BodyPartFormat.HTML, "text/html", "text/plain")
-                    mail.AlternateViews.Add(AlternateView.CreateAlternateViewFromString(part.Key, Text.Encoding.UTF8, mediaType))
+                    Dim view As AlternateView = AlternateView.CreateAlternateViewFromString(part.Key, Text.Encoding.UTF8, mediaType)
+                    view.TransferEncoding = Net.Mime.TransferEncoding.QuotedPrintable
+                    mail.AlternateViews.Add(view)
                 Next
                 For Each path As String In message.Attachments
                     Dim attachment As New Attachment(path)

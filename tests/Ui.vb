@@ -24,7 +24,8 @@ Public Module Ui
     Private Sub watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watcher.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
             Dim message As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Shown.Add(If(message Is Nothing, box.Text, CStr(message.GetValue(box))))
+            Dim prompt As Label = box.Controls.OfType(Of Label)().FirstOrDefault()
+            Shown.Add(If(message IsNot Nothing, CStr(message.GetValue(box)), If(prompt Is Nothing, box.Text, prompt.Text)))
             Dim wanted As String = If(answers.Count > 0, answers.Dequeue(), "")
             If wanted.StartsWith("=") Then
                 box.Controls.OfType(Of TextBox)().First().Text = wanted.Substring(1)

@@ -5,6 +5,8 @@ Module LiveUpdate
     Sub Main()
         Dim line As String = DateTime.Now.ToString("MM.dd.yyyy hh:mm:ss:tt") & " Live Update started"
         Console.WriteLine(line)
-        System.IO.File.AppendAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Live Update.log"), line & Environment.NewLine)
+        ' Inventory.exe starts it as "folder\Live Update.exe"; on Linux the backslash is turned round first.
+        Dim folder As String = System.IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\", "/"))
+        System.IO.File.AppendAllText(System.IO.Path.Combine(folder, "Live Update.log"), line & Environment.NewLine)
     End Sub
 End Module

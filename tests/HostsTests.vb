@@ -1,0 +1,86 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' Jobs that hand their work to another program or device: the printer, the Run key, the updater,
+''' and the end of the program. .ci/run sets up the hosts (see the README).
+''' </summary>
+<TestFixture>
+Public Class HostsTests
+    Inherits UiTest
+
+    Private Const RunKey As String = "SOFTWARE\MICROSOFT\WINDOWS\CURRENTVERSION\RUN"
+
+    ''' <summary>Waits for the PDF printer to write one more file than it held before.</summary>
+    Private Shared Function PrintedPage(ByVal print As Button) As Boolean
+        Dim pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim count = Function() If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Length, 0)
+        Dim before As Integer = count()
+        print.PerformClick()
+        For attempt As Integer = 1 To 600
+            If count() > before Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    <Test>
+    Public Sub PrintFromSuppliersAndCompanyInfoMakesAPage()
+        Dim main As Form1 = StartMain()
+        main.MenuItem5.PerformClick()
+        Assert.That(PrintedPage(Find(Of Add_Suppliers)().btnPrint))
+        main.btnCompanyInfo.PerformClick()
+        Assert.That(PrintedPage(Find(Of Company_Info)().btnPrint))
+        Assert.That(Shown, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub OptionsStartupSavesAndRemovesTheRunValue()
+        Dim main As Form1 = StartMain()
+        main.tbOptions.PerformClick()
+        Dim opts As Options = Find(Of Options)()
+        opts.Startup.Checked = True
+        opts.Button1.PerformClick()
+        Assert.That(Registry.CurrentUser.OpenSubKey(RunKey).GetValue("Inventory.exe"), [Is].EqualTo(Directory.GetCurrentDirectory() & "\Inventory.exe"))
+        main.tbOptions.PerformClick()
+        opts = Find(Of Options)()
+        Assert.That(opts.Startup.Checked)
+        opts.Startup.Checked = False
+        opts.Button1.PerformClick()
+        Assert.That(Registry.CurrentUser.OpenSubKey(RunKey).GetValueNames(), [Has].No.Member("Inventory.exe"))
+        Assert.That(Shown, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub SavingWithStartupOffWhenNoRunValueExistsChangesNothing()
+        Dim main As Form1 = StartMain()
+        Dim before As String() = Registry.CurrentUser.OpenSubKey(RunKey).GetValueNames()
+        main.tbOptions.PerformClick()
+        Find(Of Options)().Button1.PerformClick()
+        Assert.That(Registry.CurrentUser.OpenSubKey(RunKey).GetValueNames(), [Is].EqualTo(before))
+        Assert.That(Shown, [Is].Empty)
+    End Sub
+
+    ''' <summary>Runs a job that ends the program in a child process, and returns what it printed.</summary>
+    Private Shared Function RunChild(ByVal job As String) As String
+        Dim child As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tests.exe") & """ " & job) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim printed As String = child.StandardOutput.ReadToEnd()
+        Assert.That(child.WaitForExit(60000))
+        Assert.That(child.ExitCode, [Is].EqualTo(0))
+        Return printed
+    End Function
+
+    <Test>
+    Public Sub CheckForUpdatesStartsTheUpdaterAndEndsTheProgram()
+        Assert.That(RunChild("updates"), Does.Not.Contain("still running"))
+        For attempt As Integer = 1 To 100
+            If File.Exists(Path.Combine(Folder, "Live Update.log")) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.That(File.ReadAllText(Path.Combine(Folder, "Live Update.log")), Does.Contain("Live Update started"))
+    End Sub
+
+    <Test>
+    Public Sub ExitEndsTheProgram()
+        Assert.That(RunChild("exit"), Does.Not.Contain("still running"))
+    End Sub
+End Class

@@ -3,13 +3,18 @@
 Public Class InventoryTests
     Inherits UiTest
 
+    ''' <summary>Waits until the check in and out timers and the list reload have run.</summary>
+    Friend Shared Sub Settle(ByVal main As Form1)
+        Assert.That(WaitFor(Function() Not (main.CheckinTimer.Enabled Or main.CheckOUTTimer.Enabled Or main.ReloadInven.Enabled)))
+    End Sub
+
     ''' <summary>Fills the fields and presses Add New Item; the button comes back once the lists reload.</summary>
     Friend Shared Sub AddItem(ByVal main As Form1, ByVal barcode As String, ByVal description As String, ByVal quantity As String)
         main.tbSK.Text = barcode
         main.Description.Text = description
         main.TotalAvailable.Text = quantity
         main.btnAddItem.PerformClick()
-        Pump(700)
+        Settle(main)
     End Sub
 
     Private Shared Function Pick(ByVal main As Form1, ByVal barcode As String) As Form1
@@ -50,7 +55,7 @@ Public Class InventoryTests
             boxes(i).Text = "v" & i
         Next
         main.btnAddItem.PerformClick()
-        Pump(700)
+        Settle(main)
         Pick(main, "v0")
         Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, 12).Select(Function(i) "v" & i)))
         Assert.That(main.Category1.Text, [Is].EqualTo("Tools"))
@@ -66,7 +71,7 @@ Public Class InventoryTests
         main.Description.Text = "Claw hammer"
         main.TotalAvailable.Text = "15"
         main.btnUpdate.PerformClick()
-        Pump(700)
+        Settle(main)
         Assert.That(main.StatusBarPanel3.Text, [Is].EqualTo("Updates Saved 1"))
         Pick(main, "100")
         Assert.That(main.Description.Text, [Is].EqualTo("Claw hammer"))
@@ -82,7 +87,7 @@ Public Class InventoryTests
         Pick(main, "100")
         Answer("Yes")
         main.btnDelete.PerformClick()
-        Pump(700)
+        Settle(main)
         Assert.That(main.StatusBarPanel3.Text, [Is].EqualTo("Items Deleted 1"))
         Assert.That(main.EmpNumber.Items, [Is].EqualTo({"200"}))
         Assert.That(main.tbIDCount.Text, [Is].EqualTo("1"))
@@ -115,13 +120,13 @@ Public Class InventoryTests
         main.BarCode.Text = "100"
         main.QtyBox.Text = "5"
         main.tbnCheckIN.PerformClick()
-        Pump(700)
+        Settle(main)
         Assert.That(main.lbInfoBox.Text, [Is].EqualTo("5 Checked IN"))
         Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("17"))
         Assert.That(main.Category1.Text, [Is].EqualTo("Tools"))
         Assert.That(TodaysLog(), Does.Contain("Item Checked IN By " & SystemInformation.UserName & ": SN#=100 Description=Hammer Number OF Items Checked IN=5"))
         main.btnCheckOUT.PerformClick()
-        Pump(700)
+        Settle(main)
         Assert.That(main.lbInfoBox.Text, [Is].EqualTo("5 Checked OUT"))
         Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("12"))
         Assert.That(TodaysLog(), Does.Contain("Number OF Items Checked OUT=5"))
@@ -135,13 +140,13 @@ Public Class InventoryTests
         main.AutoIN.Checked = True
         main.BarCode.Text = "10"
         main.BarCode.Text = "100"
-        Pump(700)
+        Settle(main)
         Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("17"))
         main.AutoIN.Checked = False
         main.BarCode.Text = ""
         main.AutoOUT.Checked = True
         main.BarCode.Text = "100"
-        Pump(700)
+        Settle(main)
         Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("12"))
     End Sub
 

@@ -48,6 +48,15 @@ Public Module Ui
         Loop
     End Sub
 
+    ''' <summary>Lets the program's timers run until the condition holds, for ten seconds at most.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(10)
+        Do Until condition() OrElse Now > until
+            Pump(20)
+        Loop
+        Return condition()
+    End Function
+
     ''' <summary>Closes every window and removes what an earlier run left beside the program.</summary>
     Public Sub Reset()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()

@@ -29,9 +29,9 @@ Public Class ViewsTests
         Assert.That(CType(suppliers.DataGrid1.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) r("SupplierName")), [Is].EqualTo({"Acme", "Bolts Ltd"}))
     End Sub
 
-    ''' <summary>Opens Reports > Inventory with the date typed, and returns the item numbers shown.</summary>
-    Private Shared Function Report(ByVal main As Form1, ByVal day As String) As IEnumerable(Of Object)
-        main.btnInveReport.PerformClick()
+    ''' <summary>Opens the report picker from the menu item, types the date, and returns the item numbers shown.</summary>
+    Private Shared Function Report(ByVal menu As MenuItem, ByVal day As String) As IEnumerable(Of Object)
+        menu.PerformClick()
         Dim pick As Select_Report = Find(Of Select_Report)()
         pick.tbDate.Text = day
         pick.btnOpenReport.PerformClick()
@@ -44,15 +44,15 @@ Public Class ViewsTests
     Public Sub InventoryReportShowsTheItemsOfTheDateOrAllWhenBlank()
         Dim main As Form1 = StartWithRows()
         InventoryTests.AddItem(main, "200", "Saw", "3")
-        Assert.That(Report(main, Format(Now, "MM/dd/yyyy")), [Is].EqualTo({"100", "200"}))
-        Assert.That(Report(main, ""), [Is].EqualTo({"100", "200"}))
+        Assert.That(Report(main.btnInveReport, Format(Now, "MM/dd/yyyy")), [Is].EqualTo({"100", "200"}))
+        Assert.That(Report(main.MenuItem9, ""), [Is].EqualTo({"100", "200"}))
         Assert.That(Application.OpenForms.OfType(Of Select_Report)(), [Is].Empty)
     End Sub
 
     <Test>
     Public Sub InventoryReportOfADayWithNoItemsIsEmpty()
         Dim main As Form1 = StartWithRows()
-        Assert.That(Report(main, "01/01/2020"), [Is].Empty)
+        Assert.That(Report(main.btnInveReport, "01/01/2020"), [Is].Empty)
     End Sub
 
     <Test>

@@ -95,6 +95,26 @@ Public Class InventoryTests
     End Sub
 
     <Test>
+    Public Sub DemoStopsAddingAndMovingStockAtOneHundredItems()
+        StartMain().Close()
+        Using db As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(Folder, "Data.mdb"))
+            db.Open()
+            For i As Integer = 1 To 100
+                Using insert As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO Inventory VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", db)
+                    For Each value As Object In New Object() {i, "item" & i}.Concat(Enumerable.Repeat("", 14))
+                        insert.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = value})
+                    Next
+                    insert.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+        Dim main As Form1 = StartMain()
+        Assert.That(Shown, [Is].EqualTo({"You have reached the 100 item limit for this Demo."}))
+        Assert.That(main.tbIDCount.Text, [Is].EqualTo("100"))
+        Assert.That({main.btnAddItem.Enabled, main.btnDelete.Enabled, main.Expando3.Enabled, main.btBackup.Enabled, main.MenuItem13.Enabled}, [Is].All.False)
+    End Sub
+
+    <Test>
     Public Sub DeleteWithNoItemPickedDeletesNothing()
         Dim main As Form1 = StartMain()
         AddItem(main, "100", "Hammer", "12")

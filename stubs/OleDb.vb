@@ -133,17 +133,18 @@ Namespace Global.System.Data.OleDb
             Return Fill(dataSet, "Table")
         End Function
 
-        ''' <summary>Opens the connection for the fill and closes it after, as the OLE DB adapter does.</summary>
+        ''' <summary>A closed connection is opened for the fill and closed after, as the OLE DB adapter does.</summary>
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
+            Dim wasClosed As Boolean = connection.Inner.State = ConnectionState.Closed
             Using adapter As New SqliteDataAdapter(SelectCommand.Inner)
                 For Each mapping As Common.DataTableMapping In TableMappings
                     adapter.TableMappings.Add(mapping.SourceTable, mapping.DataSetTable)
                 Next
-                connection.Open()
+                If wasClosed Then connection.Open()
                 Try
                     Return adapter.Fill(dataSet, srcTable)
                 Finally
-                    connection.Close()
+                    If wasClosed Then connection.Close()
                 End Try
             End Using
         End Function

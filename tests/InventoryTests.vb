@@ -153,6 +153,24 @@ Public Class InventoryTests
     End Sub
 
     <Test>
+    Public Sub AnEmptyQuantityOrStockCountsAsZero()
+        Dim main As Form1 = StartMain()
+        AddItem(main, "100", "Hammer", "")
+        main.BarCode.Text = "100"
+        main.QtyBox.Text = "5"
+        main.tbnCheckIN.PerformClick()
+        Settle(main)
+        Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("5"))
+        main.BarCode.Text = "100"
+        main.QtyBox.Text = ""
+        main.btnCheckOUT.PerformClick()
+        Settle(main)
+        Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("5"))
+        Assert.That(main.lbInfoBox.Text, [Is].EqualTo(" Checked OUT"))
+        Assert.That(Shown, [Is].Empty)
+    End Sub
+
+    <Test>
     Public Sub AutoChecksInOrOutAsSoonAsAKnownBarcodeIsTyped()
         Dim main As Form1 = StartMain()
         AddItem(main, "100", "Hammer", "12")

@@ -9,6 +9,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
         Friend Inner As SqliteConnection
         Private ReadOnly readers As New List(Of SqliteDataReader)
+        Private ReadOnly commands As New List(Of OleDbCommand)
 
         Public Sub New(ByVal connectionString As String)
             Inner = New SqliteConnection("Data Source=" & DataSourceOf(connectionString) & ";FailIfMissing=True")
@@ -33,12 +34,23 @@ Namespace Global.System.Data.OleDb
             readers.Add(reader)
         End Sub
 
-        ''' <summary>Jet lets a connection close under an open reader; SQLite needs the reader closed first.</summary>
+        Friend Sub Track(ByVal command As OleDbCommand)
+            If Not commands.Contains(command) Then commands.Add(command)
+        End Sub
+
+        ''' <summary>
+        ''' Jet lets a connection close under an open reader; SQLite needs the reader closed first.
+        ''' The commands' SQLite statements are released here too, not left to the garbage collector.
+        ''' </summary>
         Public Sub Close()
             For Each reader As SqliteDataReader In readers
                 reader.Close()
             Next
             readers.Clear()
+            For Each command As OleDbCommand In commands
+                command.Release()
+            Next
+            commands.Clear()
             Inner.Close()
         End Sub
     End Class
@@ -50,16 +62,25 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
             Me.connection = connection
             Inner = New SqliteCommand(commandText, connection.Inner)
-            Parameters = New OleDbParameterCollection(Inner)
+            Parameters = New OleDbParameterCollection(Me)
         End Sub
 
         Public ReadOnly Property Parameters As OleDbParameterCollection
 
+        ''' <summary>Frees the command's SQLite statements; its text and parameters stay for another run.</summary>
+        Friend Sub Release()
+            Dim fresh As SqliteCommand = CType(Inner.Clone(), SqliteCommand)
+            Inner.Dispose()
+            Inner = fresh
+        End Sub
+
         Public Function ExecuteNonQuery() As Integer
+            connection.Track(Me)
             Return Inner.ExecuteNonQuery()
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
+            connection.Track(Me)
             Dim reader As SqliteDataReader = Inner.ExecuteReader()
             connection.Track(reader)
             Return New OleDbDataReader(reader)
@@ -67,9 +88,9 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbParameterCollection
-        Private ReadOnly command As SqliteCommand
+        Private ReadOnly command As OleDbCommand
 
-        Friend Sub New(ByVal command As SqliteCommand)
+        Friend Sub New(ByVal command As OleDbCommand)
             Me.command = command
         End Sub
 
@@ -77,7 +98,7 @@ Namespace Global.System.Data.OleDb
         Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As Object
             Dim parameter As New SqliteParameter()
             parameter.Value = value
-            command.Parameters.Add(parameter)
+            command.Inner.Parameters.Add(parameter)
             Return parameter
         End Function
     End Class
@@ -136,6 +157,7 @@ Namespace Global.System.Data.OleDb
         ''' <summary>A closed connection is opened for the fill and closed after, as the OLE DB adapter does.</summary>
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
             Dim wasClosed As Boolean = connection.Inner.State = ConnectionState.Closed
+            connection.Track(SelectCommand)
             Using adapter As New SqliteDataAdapter(SelectCommand.Inner)
                 For Each mapping As Common.DataTableMapping In TableMappings
                     adapter.TableMappings.Add(mapping.SourceTable, mapping.DataSetTable)

@@ -287,7 +287,7 @@ Partial Public Class Email
         Me.Controls.Add(Me.tbAttachments)
         Me.Controls.Add(Me.tbBody)
         Me.Controls.Add(Me.Label1)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Menu = Me.MainMenu1
         Me.Name = "Email"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -155,6 +155,10 @@ Partial Public Class Email
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
+
+    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+        Me.Close()
+    End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         If MessageBox.Show("This will open your default Web Browser", "Inventory manager", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             System.Diagnostics.Process.Start("http://www.contact.example/Contact%20us.html")

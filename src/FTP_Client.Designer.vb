@@ -278,7 +278,7 @@ Partial Class FTP_Client
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.tbnUpload)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Menu = Me.MainMenu1
         Me.Name = "FTP_Client"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

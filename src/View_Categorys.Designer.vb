@@ -103,7 +103,7 @@ Partial Class View_Categorys
         Me.ClientSize = New System.Drawing.Size(906, 643)
         Me.Controls.Add(Me.DataGrid1)
         Me.Controls.Add(Me.Button1)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Menu = Me.MainMenu_App
         Me.Name = "View_Categorys"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

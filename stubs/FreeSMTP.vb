@@ -68,12 +68,22 @@ Namespace Global.Quiksoft.FreeSMTP
                     End Select
                 Next
                 mail.Subject = message.Subject
-                For Each part As KeyValuePair(Of String, BodyPartFormat) In message.BodyParts
-                    Dim mediaType As String = If(part.Value = BodyPartFormat.HTML, "text/html", "text/plain")
-                    Dim view As AlternateView = AlternateView.CreateAlternateViewFromString(part.Key, Text.Encoding.UTF8, mediaType)
-                    view.TransferEncoding = Net.Mime.TransferEncoding.QuotedPrintable
-                    mail.AlternateViews.Add(view)
-                Next
+                If message.Attachments.Count = 0 Then
+                    For Each part As KeyValuePair(Of String, BodyPartFormat) In message.BodyParts
+                        Dim mediaType As String = If(part.Value = BodyPartFormat.HTML, "text/html", "text/plain")
+                        Dim view As AlternateView = AlternateView.CreateAlternateViewFromString(part.Key, Text.Encoding.UTF8, mediaType)
+                        view.TransferEncoding = Net.Mime.TransferEncoding.QuotedPrintable
+                        mail.AlternateViews.Add(view)
+                    Next
+                ElseIf message.BodyParts.Count > 0 Then
+                    ' Mono's SmtpClient writes alternate views beside attachments with no part of
+                    ' their own, so a message with attachments has one body: its plain part, else its first.
+                    Dim body As KeyValuePair(Of String, BodyPartFormat) = message.BodyParts.Find(Function(part) part.Value = BodyPartFormat.Plain)
+                    If body.Key Is Nothing Then body = message.BodyParts(0)
+                    mail.Body = body.Key
+                    mail.IsBodyHtml = body.Value = BodyPartFormat.HTML
+                    mail.BodyEncoding = New Text.UTF8Encoding(False)
+                End If
                 For Each path As String In message.Attachments
                     Dim attachment As New Attachment(path)
                     attachment.Name = path.Substring(path.Replace("\", "/").LastIndexOf("/"c) + 1)

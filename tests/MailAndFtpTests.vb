@@ -55,6 +55,16 @@ Public Class MailAndFtpTests
     End Sub
 
     <Test>
+    Public Sub EmailExitClosesTheWindowAndKeepsTheDraft()
+        StartMain().MenuItem12.PerformClick()
+        Dim mail As Email = Find(Of Email)()
+        mail.tbBody.Text = "half written"
+        mail.MenuItem3.PerformClick()
+        Assert.That(mail.IsDisposed)
+        Assert.That(File.ReadAllText(Path.Combine(Folder, "lastEmail.txt")), Does.StartWith("half written"))
+    End Sub
+
+    <Test>
     Public Sub EditMenuActsOnTheBody()
         StartMain().MenuItem12.PerformClick()
         Dim mail As Email = Find(Of Email)()
@@ -84,7 +94,11 @@ Public Class MailAndFtpTests
         Assert.That(Shown.Last(), [Is].EqualTo("Error Report Sent Successfully Thank you."))
         Dim message As String = smtp.Message("Error Report")
         Assert.That(message, Does.Contain("Subject: Oakdale's Inventory Bata1. Demo 100 Item Limit Version=1.0.0.0 Error Report"))
-        Assert.That(message, Does.Contain("already exists").And.Contain("filename=ErrorLog.txt"))
+        Dim reader As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-c ""import email, email.policy, sys; m = email.message_from_string(sys.stdin.read().lstrip(), policy=email.policy.default); b = m.get_body(); print(b.get_content() if b else ''); print([a.get_filename() for a in m.iter_attachments()])""") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        reader.StandardInput.Write(message)
+        reader.StandardInput.Close()
+        Assert.That(reader.StandardOutput.ReadToEnd(), Does.Contain("already exists").And.EndWith("['ErrorLog.txt']" & vbLf))
         Assert.That(TodaysLog(), Does.Contain("Error Report Sent Successfully"))
     End Sub
 

@@ -60,6 +60,31 @@ Public Class HostsTests
         Assert.That(Shown, [Is].Empty)
     End Sub
 
+    ''' <summary>The four web links, with BROWSER set to a script that writes down the address it is given.</summary>
+    <Test>
+    Public Sub WebLinksHandTheirAddressesToTheBrowser()
+        Dim opened As String = Path.Combine(NewFolder(), "opened.txt")
+        Dim browser As String = Path.Combine(NewFolder(), "browser")
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & opened & "'" & vbLf)
+        Process.Start("chmod", "+x " & browser).WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        Dim main As Form1 = StartMain()
+        main.MenuItem14.PerformClick()
+        main.MenuItem24.PerformClick()
+        Find(Of ZALSANOR.Help)().MenuItem4.PerformClick()
+        main.MenuItem16.PerformClick()
+        Find(Of Register)().btnPurchase.PerformClick()
+        main.MenuItem12.PerformClick()
+        Dim link As LinkLabel = Find(Of Email)().LinkLabel1
+        Answer("Yes")
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        Assert.That(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 4))
+        Environment.SetEnvironmentVariable("BROWSER", Nothing)
+        Assert.That(File.ReadAllLines(opened), [Is].EquivalentTo({"http://www.software-vendor.example/Products.html", "http://www.vendor.example/Products.html",
+                                                                   "https://www.vendor.example/HenrysInventory.html", "http://www.contact.example/Contact%20us.html"}))
+        Assert.That(Shown, [Is].EqualTo({"This will open your default Web Browser"}))
+    End Sub
+
     ''' <summary>Runs a job that ends the program in a child process, and returns what it printed.</summary>
     Private Shared Function RunChild(ByVal job As String) As String
         Dim child As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tests.exe") & """ " & job) With {.UseShellExecute = False, .RedirectStandardOutput = True})

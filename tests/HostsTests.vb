@@ -77,7 +77,7 @@ Public Class HostsTests
         main.MenuItem12.PerformClick()
         Dim link As LinkLabel = Find(Of Email)().LinkLabel1
         Answer("Yes")
-        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        ClickLink(link)
         Assert.That(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 4))
         Environment.SetEnvironmentVariable("BROWSER", Nothing)
         Assert.That(File.ReadAllLines(opened), [Is].EquivalentTo({"http://www.software-vendor.example/Products.html", "http://www.vendor.example/Products.html",

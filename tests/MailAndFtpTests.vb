@@ -50,7 +50,7 @@ Public Class MailAndFtpTests
         Find(Of Email)().Close()
         main.MenuItem16.PerformClick()
         Dim link As LinkLabel = Find(Of Register)().LinkLabel1
-        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        ClickLink(link)
         Assert.That(Find(Of Email)().tbSubject.Text, [Is].EqualTo("My Company"))
     End Sub
 

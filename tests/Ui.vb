@@ -95,6 +95,11 @@ Public Module Ui
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
+    ''' <summary>Clicks a link label's first link, as a user does.</summary>
+    Public Sub ClickLink(ByVal link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
     Public Function TodaysLog() As String
         Return File.ReadAllText(Path.Combine(Folder, "Inventory Logs", Format(Now, "MM.dd.yyyy") & " InventoryLog.txt"))
     End Function

@@ -35,9 +35,9 @@ Partial Public Class Add_Categorys
             tbdate.Text = Format(Now(), "MM/dd/yyyy")
             Dim EMPName As String = EmpNumber.SelectedItem
 
-            ' Text plus 1 adds numerically, so a count of 3 gives the new ID 4. This relies on
+            ' Text plus 1 adds numerically, so a highest ID of 3 gives the new ID 4. This relies on
             ' load_Categorys having filled the box; an empty box throws and is logged.
-            tbIDNum.Text = tbIDNum.Text + 1
+            Dim NewID As Integer = tbIDNum.Text + 1
 
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
@@ -46,16 +46,17 @@ Partial Public Class Add_Categorys
             ' table's column order: ID, Category, DateStamp.
             Me.str = "insert into Categorys values(?,?,?)"
             cmd = New OleDbCommand(str, cn)
-            cmd.Parameters.AddWithValue("@ID", CInt(tbIDNum.Text))
+            cmd.Parameters.AddWithValue("@ID", NewID)
             cmd.Parameters.AddWithValue("@Category", tbCategory.Text)
             cmd.Parameters.AddWithValue("@DateStamp", tbdate.Text)
             icount = cmd.ExecuteNonQuery
+            cn.Close()
             MessageBox.Show("Updates Saved " & icount)
 
             tbCategory.Text = ""
             ItemLoad()
-            ' This must run after each change, because it resets tbIDNum to the row count that the
-            ' next Add uses for its ID.
+            ' This must run after each change, because it resets tbIDNum to the highest ID that the
+            ' next Add counts on from.
             load_Categorys()
             tbCategory.Focus()
 
@@ -81,12 +82,12 @@ Partial Public Class Add_Categorys
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
 
-            ' COUNT(*) returns one row, so the loop sets tbIDNum exactly once.
-            cmd = New OleDbCommand("select COUNT(*) from Categorys", cn)
+            ' MAX(ID) returns one row, so the loop sets tbIDNum exactly once; an empty table gives 0.
+            cmd = New OleDbCommand("select MAX(ID) from Categorys", cn)
             dr = cmd.ExecuteReader()
 
             While dr.Read() = True
-                tbIDNum.Text = dr(0)
+                tbIDNum.Text = If(IsDBNull(dr(0)), 0, dr(0))
             End While
 
         Catch ex As Exception
@@ -96,7 +97,7 @@ Partial Public Class Add_Categorys
             w.WriteLine("End Error")
             w.Close()
         End Try
-        dr.Close()
+        If Not dr Is Nothing Then dr.Close()
         cn.Close()
     End Sub
 
@@ -109,20 +110,27 @@ Partial Public Class Add_Categorys
         Dim cn As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Application.StartupPath & "\Data.mdb")
         statement = "SELECT Category FROM Categorys ORDER BY Category Asc"
         Dim cmd As New OleDbCommand(statement, cn)
+        Try
+            cn.Open()
 
-        cn.Open()
+            Dim dr As OleDbDataReader = cmd.ExecuteReader
 
-        Dim dr As OleDbDataReader = cmd.ExecuteReader
-
-        While dr.Read
-            ' Only the last field survives in s; the query selects one column, so s holds the
-            ' Category.
-            For i = 0 To dr.FieldCount - 1
-                s = dr(i)
-            Next
-            EmpNumber.Items.Add(s)
-            count = count + 1
-        End While
+            While dr.Read
+                ' Only the last field survives in s; the query selects one column, so s holds the
+                ' Category.
+                For i = 0 To dr.FieldCount - 1
+                    s = dr(i)
+                Next
+                EmpNumber.Items.Add(s)
+                count = count + 1
+            End While
+        Catch ex As Exception
+            MessageBox.Show(vbCrLf & ex.Message(), "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            w = IO.File.AppendText(Application.StartupPath & "\Inventory Logs\ErrorLog.txt")
+            w.WriteLine(ex.Message & " TimeStamp=" & Format(Now(), "MM.dd.yyyy hh:mm:ss:tt"))
+            w.WriteLine("End Error")
+            w.Close()
+        End Try
         cn.Close()
     End Sub
 
@@ -147,6 +155,7 @@ Partial Public Class Add_Categorys
             cmd.Parameters.AddWithValue("@OldCategory", If(EMPName, ""))
 
             icount = cmd.ExecuteNonQuery
+            cn.Close()
 
             MessageBox.Show("Updates Saved " & icount)
 
@@ -179,6 +188,7 @@ Partial Public Class Add_Categorys
             cmd.Parameters.AddWithValue("@Category", If(EMPName, ""))
 
             icount = cmd.ExecuteNonQuery
+            cn.Close()
 
             MessageBox.Show("EMP Deleted " & icount)
 
@@ -228,7 +238,7 @@ Partial Public Class Add_Categorys
             w.WriteLine("End Error")
             w.Close()
         End Try
-        dr.Close()
+        If Not dr Is Nothing Then dr.Close()
         cn.Close()
     End Sub
 End Class

@@ -29,7 +29,7 @@ Public Class Add_Suppliers
     End Sub
 
     Private Sub Add_Suppliers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The row count is loaded before the names, because Add New derives the next ID from it.
+        ' The highest ID is loaded before the names, because Add New derives the next ID from it.
         load_Supplier()
         ItemLoad()
     End Sub
@@ -39,11 +39,11 @@ Public Class Add_Suppliers
             ' only to 32-bit processes.
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
-            ' COUNT(*) returns exactly one row, so the loop body runs once.
-            cmd = New OleDbCommand("select COUNT(*) from Suppliers", cn)
+            ' MAX(ID) returns exactly one row, so the loop body runs once; an empty table gives 0.
+            cmd = New OleDbCommand("select MAX(ID) from Suppliers", cn)
             dr = cmd.ExecuteReader
             Do While dr.Read
-                tbIDNum1.Text = dr(0)
+                tbIDNum1.Text = If(IsDBNull(dr(0)), 0, dr(0))
             Loop
         Catch ex As Exception
             MessageBox.Show(vbCrLf & ex.Message, "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -55,7 +55,7 @@ Public Class Add_Suppliers
             w.WriteLine("End Error")
             w.Close()
         End Try
-        dr.Close()
+        If Not dr Is Nothing Then dr.Close()
         cn.Close()
     End Sub
     Public Sub ItemLoad()
@@ -74,25 +74,33 @@ Public Class Add_Suppliers
 
         query = "SELECT SupplierName FROM Suppliers ORDER BY SupplierName Asc"
         comm = New OleDbCommand(query, connection)
-        connection.Open()
-        reader = comm.ExecuteReader
-        Do While reader.Read
-            ' Only one column is selected, so s ends up holding SupplierName.
-            For i = 0 To reader.FieldCount - 1
-                s = reader(i)
-            Next
-            EmpNumber.Items.Add(s)
-            count += 1
-        Loop
+        Try
+            connection.Open()
+            reader = comm.ExecuteReader
+            Do While reader.Read
+                ' Only one column is selected, so s ends up holding SupplierName.
+                For i = 0 To reader.FieldCount - 1
+                    s = reader(i)
+                Next
+                EmpNumber.Items.Add(s)
+                count += 1
+            Loop
+        Catch ex As Exception
+            MessageBox.Show(vbCrLf & ex.Message, "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            w = IO.File.AppendText(Application.StartupPath & "\Inventory Logs\ErrorLog.txt")
+            w.WriteLine(ex.Message & " TimeStamp=" & Format(Now, "MM.dd.yyyy hh:mm:ss:tt"))
+            w.WriteLine("End Error")
+            w.Close()
+        End Try
         connection.Close()
     End Sub
 
     Private Sub btnAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNew.Click
         Try
-            ' The new ID is the current row count plus one. For example, 7 suppliers give ID 8.
-            ' The box is bumped before the insert, and it is reloaded from COUNT(*) only when the
-            ' insert succeeds.
-            tbIDNum1.Text = CDbl(tbIDNum1.Text) + 1
+            ' The new ID is the highest ID plus one. For example, a highest ID of 7 gives ID 8.
+            ' The box keeps the highest ID, and it is reloaded from MAX(ID) only when the insert
+            ' succeeds.
+            Dim NewID As Integer = CDbl(tbIDNum1.Text) + 1
             Dim a As String = Me.EmpNumber.SelectedItem
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
@@ -100,7 +108,7 @@ Public Class Add_Suppliers
             ' follow the table's column order, with ID first and Notes last.
             str = "insert into Suppliers values(?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
             cmd = New OleDbCommand(str, cn)
-            cmd.Parameters.AddWithValue("@ID", CInt(tbIDNum1.Text))
+            cmd.Parameters.AddWithValue("@ID", NewID)
             cmd.Parameters.AddWithValue("@SupplierName", Me.tbSupplier.Text)
             cmd.Parameters.AddWithValue("@ContactName", Me.tbContact.Text)
             cmd.Parameters.AddWithValue("@ContactTitle", Me.tbContactTitle.Text)
@@ -115,6 +123,7 @@ Public Class Add_Suppliers
             cmd.Parameters.AddWithValue("@EmailAddress", Me.tbEmail.Text)
             cmd.Parameters.AddWithValue("@Notes", Me.tbNotes.Text)
             icount = cmd.ExecuteNonQuery
+            cn.Close()
             MessageBox.Show("Updates Saved " & icount)
             load_Supplier()
             ItemLoad()
@@ -158,6 +167,7 @@ Public Class Add_Suppliers
             ' many rows matched.
             cmd.Parameters.AddWithValue("@OldSupplierName", If(a, ""))
             icount = cmd.ExecuteNonQuery
+            cn.Close()
             MessageBox.Show("Updates Saved " & icount)
             load_Supplier()
             ItemLoad()
@@ -184,6 +194,7 @@ Public Class Add_Suppliers
             ' how many.
             cmd.Parameters.AddWithValue("@SupplierName", If(a, ""))
             icount = cmd.ExecuteNonQuery
+            cn.Close()
             MessageBox.Show("EMP Deleted " & icount)
             EmpNumber.Text = ""
             Me.tbSupplier.Text = ""
@@ -245,7 +256,7 @@ Public Class Add_Suppliers
             w.WriteLine("End Error")
             w.Close()
         End Try
-        dr.Close()
+        If Not dr Is Nothing Then dr.Close()
         cn.Close()
     End Sub
 
@@ -282,7 +293,7 @@ Public Class Add_Suppliers
             w.WriteLine("End Error")
             w.Close()
         End Try
-        dr.Close()
+        If Not dr Is Nothing Then dr.Close()
         cn.Close()
     End Sub
 #Region "PRINT"
@@ -316,6 +327,8 @@ Public Class Add_Suppliers
         ' used again.
         g.ReleaseHdc(dc2)
         mg.ReleaseHdc(dc1)
+        g.Dispose()
+        mg.Dispose()
         Return bmp
     End Function
 
@@ -341,6 +354,7 @@ Public Class Add_Suppliers
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' Any failure, such as having no printer installed, jumps to L0.
         On Error GoTo L0
+        If Not m_PrintBitmap Is Nothing Then m_PrintBitmap.Dispose()
         m_PrintBitmap = GetFormImage()
         Me.STName = Me.Text
         m_PrintDocument = New Printing.PrintDocument

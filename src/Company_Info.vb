@@ -50,17 +50,17 @@ Public Class Company_Info
 
             ' Columns are read by ordinal, skipping column 0, so the table's column order must
             ' match 1 to 9. With several rows the last one read fills the boxes; with none, they
-            ' keep their text.
+            ' keep their text. An empty (null) column gives an empty box.
             Do While dr.Read()
-                tbSupplier.Text = dr.Item(1)
-                tbAddress.Text = dr.Item(2)
-                tbCity.Text = dr.Item(3)
-                tbPostal.Text = dr.Item(4)
-                tbState.Text = dr.Item(5)
-                tbCountry.Text = dr.Item(6)
-                tbPhone.Text = dr.Item(7)
-                tbFax.Text = dr.Item(8)
-                tbNotes.Text = dr.Item(9)
+                tbSupplier.Text = dr.Item(1).ToString()
+                tbAddress.Text = dr.Item(2).ToString()
+                tbCity.Text = dr.Item(3).ToString()
+                tbPostal.Text = dr.Item(4).ToString()
+                tbState.Text = dr.Item(5).ToString()
+                tbCountry.Text = dr.Item(6).ToString()
+                tbPhone.Text = dr.Item(7).ToString()
+                tbFax.Text = dr.Item(8).ToString()
+                tbNotes.Text = dr.Item(9).ToString()
 
             Loop
         Catch ex As Exception
@@ -71,7 +71,7 @@ Public Class Company_Info
             w.WriteLine("End Error")
             w.Close()
         End Try
-        dr.Close()
+        If Not dr Is Nothing Then dr.Close()
         cn.Close()
 
     End Sub
@@ -97,6 +97,7 @@ Public Class Company_Info
             cmd.Parameters.AddWithValue("@FaxNumber", tbFax.Text)
             cmd.Parameters.AddWithValue("@Notes", tbNotes.Text)
             icount = cmd.ExecuteNonQuery
+            cn.Close()
             MessageBox.Show("Updates Saved " & icount)
             load_Company()
 
@@ -167,6 +168,8 @@ Public Class Company_Info
         ' Release the Hdc's of the Graphics.
         g.ReleaseHdc(FormDC)
         ImageGraphic.ReleaseHdc(ImageDC)
+        g.Dispose()
+        ImageGraphic.Dispose()
 
         Return FormImage
     End Function
@@ -186,6 +189,7 @@ Public Class Company_Info
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         On Error GoTo L0
         ' PrintPage reads m_PrintBitmap, so it must be set before Print is called.
+        If Not m_PrintBitmap Is Nothing Then m_PrintBitmap.Dispose()
         m_PrintBitmap = GetFormImage()
 
         STName = Me.Text

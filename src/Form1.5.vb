@@ -80,17 +80,20 @@ Public Sub CategoryItems()
     sqlCategory = "SELECT Category FROM Categorys ORDER BY Category Asc" '--Writes query to retrieve values from the database--'
     dBcmd = New OleDbCommand(sqlCategory, dBcon)
     dBcon.Open()
-    r = dBcmd.ExecuteReader
-    While r.Read()
-        ' Only the last field of each row is kept; the query selects a single column, so that is
-        ' always the Category value.
-        For i = 0 To r.FieldCount - 1
-            value1 = CStr(r.Item(i))
-        Next
-        Category1.Items.Add(value1)
-        x = x + 1
-    End While
-    dBcon.Close()
+    Try
+        r = dBcmd.ExecuteReader
+        While r.Read()
+            ' Only the last field of each row is kept; the query selects a single column, so that is
+            ' always the Category value.
+            For i = 0 To r.FieldCount - 1
+                value1 = CStr(r.Item(i))
+            Next
+            Category1.Items.Add(value1)
+            x = x + 1
+        End While
+    Finally
+        dBcon.Close()
+    End Try
 End Sub
 
 ''' <summary>
@@ -108,15 +111,18 @@ Public Sub SupplierItems()
         sqlSupplier = "SELECT SupplierName FROM Suppliers ORDER BY SupplierName Asc" '--Writes query to retrieve values from the database--'
         dBcmd = New OleDbCommand(sqlSupplier, dBcon)
         dBcon.Open()
-        r = dBcmd.ExecuteReader
-        While r.Read()
-            For i = 0 To r.FieldCount - 1
-                value1 = CStr(r.Item(i))
-            Next
-            Supplier1.Items.Add(value1)
-            x = x + 1
-        End While
-        dBcon.Close()
+        Try
+            r = dBcmd.ExecuteReader
+            While r.Read()
+                For i = 0 To r.FieldCount - 1
+                    value1 = CStr(r.Item(i))
+                Next
+                Supplier1.Items.Add(value1)
+                x = x + 1
+            End While
+        Finally
+            dBcon.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -550,6 +556,9 @@ End Sub
             End While
             Me.Category1.Text = Category
             Me.Supplier1.Text = Supplier
+            ' CheckinTimer ticks only after the reader and the connection have been closed, and
+            ' a lookup that fails leaves it off.
+            CheckinTimer.Enabled = True
         Catch ex As Exception
             MessageBox.Show(vbCrLf & ex.Message, "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             w = File.AppendText(Application.StartupPath & "\Inventory Logs\ErrorLog.txt")
@@ -561,8 +570,6 @@ End Sub
         End Try
         dr.Close()
         cn.Close()
-        ' CheckinTimer starts only after the reader and the connection have been closed.
-        CheckinTimer.Enabled = True
     End Sub
 
 End Class

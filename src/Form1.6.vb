@@ -65,9 +65,10 @@ Partial Public Class Form1
             cmd.Parameters.AddWithValue("?", MaxStockLevel.Text)
             cmd.Parameters.AddWithValue("?", tbdate.Text)
             cmd.Parameters.AddWithValue("?", BarCode.Text)
-            ' icount is the number of rows changed. The label and log below are written even when
-            ' it is 0.
+            ' icount is the number of rows changed. When it is 0 no item has that bar code, and the
+            ' error goes to the Catch instead of the label and log below.
             icount = cmd.ExecuteNonQuery()
+            If icount = 0 Then Throw New Exception("No item has the bar code " & BarCode.Text)
             lbInfoBox.Text = QtyBox.Text & " Checked IN"
             ' The log reads tbSK, Description and QtyBox, so it must run before btnclearF clears
             ' the form.
@@ -135,6 +136,9 @@ Partial Public Class Form1
             End While
             Category1.Text = strCategory
             Supplier1.Text = strSupplier
+            ' The check-out update runs from this timer's tick, after the fields are loaded. A
+            ' lookup that fails leaves the timer off, so no partly loaded fields are written.
+            CheckOUTTimer.Enabled = True
         Catch ex As Exception
             MessageBox.Show(vbCrLf & ex.Message, "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             w = File.AppendText(Application.StartupPath & "\Inventory Logs\ErrorLog" & ".txt")
@@ -149,9 +153,6 @@ Partial Public Class Form1
         End Try
         dr.Close()
         cn.Close()
-        ' The check-out update runs from this timer's tick, after the fields are loaded. The timer
-        ' is enabled even when the lookup above failed.
-        CheckOUTTimer.Enabled = True
     End Sub
     Private Sub CheckOUTTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOUTTimer.Tick
         CheckOUTTimer.Stop()
@@ -200,6 +201,7 @@ Partial Public Class Form1
             cmd.Parameters.AddWithValue("?", tbdate.Text)
             cmd.Parameters.AddWithValue("?", BarCode.Text)
             icount = cmd.ExecuteNonQuery()
+            If icount = 0 Then Throw New Exception("No item has the bar code " & BarCode.Text)
             lbInfoBox.Text = QtyBox.Text & " Checked OUT"
             CheckOUTlog()
             btnclearF.PerformClick()
@@ -237,9 +239,9 @@ Partial Public Class Form1
     End Sub
     Private Sub Backup()
         Dim FilePath As String = Application.StartupPath & "\Inventory Backup\Inventory.mdb"
-        ' File.Copy does not overwrite, so the old backup is removed first. Only one backup is
-        ' ever kept.
-        If fso.FileExists(FilePath) Then
+        ' File.Copy does not overwrite, so the old backup is removed first, but only when there is
+        ' a Data.mdb to replace it. Only one backup is ever kept.
+        If fso.FileExists(FilePath) And fso.FileExists(Application.StartupPath & "\Data.mdb") Then
             Kill(Application.StartupPath & "\Inventory Backup\Inventory.mdb")
         Else
 
@@ -284,9 +286,9 @@ Partial Public Class Form1
     Private Sub Restore()
         Try
             Dim FilePath As String = Application.StartupPath & "\Data.mdb"
-            ' Data.mdb is deleted before the backup is looked for. If no backup exists, the copy
-            ' is skipped and no Data.mdb remains.
-            If fso.FileExists(FilePath) Then
+            ' Data.mdb is deleted only when there is a backup to copy over it. If no backup
+            ' exists, the copy is skipped and Data.mdb stays.
+            If fso.FileExists(FilePath) And fso.FileExists(Application.StartupPath & "\Inventory Backup\Inventory.mdb") Then
                 Kill(Application.StartupPath & "\Data.mdb")
             Else
 
@@ -418,7 +420,9 @@ Partial Public Class Form1
                 Exit Sub
             End If
 
-            Dim str As String
+            ' Its own connection, command and reader: the check in or out that it starts below
+            ' replaces Form1's shared ones before these are closed.
+            Dim str As String, cn As OleDbConnection, cmd As OleDbCommand, dr As OleDbDataReader
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
 
@@ -429,8 +433,8 @@ Partial Public Class Form1
                 str = dr(1)
             End While
             ' VB compares a Nothing string as if it were empty. When no row matches, str stays
-            ' Nothing, so an empty BarCode still passes this test.
-            If BarCode.Text = str Then
+            ' Nothing, so it is tested first, else an empty BarCode would pass.
+            If Not str Is Nothing And BarCode.Text = str Then
                 If AutoIN.Checked = True Then
                     tbnCheckIN.PerformClick()
                 End If
@@ -482,7 +486,7 @@ Partial Public Class Form1
             oMessage.Recipients.Add("reports@mailhost.example", "Support", RecipientType.To)
             oMessage.Subject = Me.Text + " Version=" & ProductVersion & " Error Report"
             ' write the body of the message to the email, as HTML and as plain text...
-            oMessage.BodyParts.Add("<html><body>" & SendError & "</body></html>", BodyPartFormat.HTML)
+            oMessage.BodyParts.Add("<html><body>" & Net.WebUtility.HtmlEncode(SendError).Replace(vbLf, "<br>") & "</body></html>", BodyPartFormat.HTML)
             oMessage.BodyParts.Add(SendError, BodyPartFormat.Plain)
             ' let's add an attachment to the message...
             oMessage.Attachments.Add(Application.StartupPath & "\Inventory Logs\ErrorLog" & ".txt")

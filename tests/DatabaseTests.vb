@@ -66,6 +66,49 @@ Public Class DatabaseTests
     End Sub
 
     <Test>
+    Public Sub NewCategoryAndSupplierIdsFollowTheHighestAfterAnOlderOneIsDeleted()
+        Dim main As Form1 = StartMain()
+        AddCategory(main, "Tools")
+        AddCategory(main, "Paint")
+        AddSupplier(main, "Acme")
+        AddSupplier(main, "Bolts Ltd")
+        Dim cats As Add_Categorys = Open(Of Add_Categorys)()
+        cats.EmpNumber.SelectedItem = "Tools"
+        cats.tbdelete.PerformClick()
+        cats.tbCategory.Text = "Glue"
+        cats.btnAddNew.PerformClick()
+        Dim sup As Add_Suppliers = Open(Of Add_Suppliers)()
+        sup.EmpNumber.SelectedItem = "Acme"
+        sup.tbdelete.PerformClick()
+        sup.tbSupplier.Text = "Nails Inc"
+        sup.btnAddNew.PerformClick()
+        Assert.That(Sql("SELECT Category || '=' || ID FROM Categorys ORDER BY ID"), [Is].EqualTo({"Paint=2", "Glue=3"}))
+        Assert.That(Sql("SELECT SupplierName || '=' || ID FROM Suppliers ORDER BY ID"), [Is].EqualTo({"Bolts Ltd=2", "Nails Inc=3"}))
+    End Sub
+
+    ''' <summary>Adding, renaming and deleting leave no connection to Data.mdb open behind them.</summary>
+    <Test>
+    Public Sub CategoryAndSupplierChangesCloseTheirConnections()
+        Dim main As Form1 = StartMain()
+        Dim cats As Add_Categorys = Open(Of Add_Categorys)()
+        Dim sup As Add_Suppliers = Open(Of Add_Suppliers)()
+        For Each click As Button In {cats.btnAddNew, cats.btnUpdate, cats.tbdelete, sup.btnAddNew, sup.btnUpdate, sup.tbdelete}
+            click.PerformClick()
+        Next
+        Dim find As Process = Process.Start(New ProcessStartInfo("find", "/proc/" & Process.GetCurrentProcess().Id & "/fd -lname *Data.mdb") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.That(find.StandardOutput.ReadToEnd(), [Is].Empty)
+    End Sub
+
+    ''' <summary>With Data.mdb gone, each window reports the error and still opens.</summary>
+    <Test>
+    Public Sub CategorysSuppliersAndCompanyInfoOpenWhenTheDatabaseIsMissing()
+        StartMain().Close()
+        File.Delete(Path.Combine(Folder, "Data.mdb"))
+        Assert.That(Open(Of Add_Categorys)().Visible And Open(Of Add_Suppliers)().Visible And Open(Of Company_Info)().Visible)
+        Assert.That(Shown, [Has].Count.EqualTo(5).And.All.Contain("database file"))
+    End Sub
+
+    <Test>
     Public Sub DeletingWithNoCategoryPickedDeletesNothing()
         AddCategory(StartMain(), "Tools")
         Dim cats As Add_Categorys = Open(Of Add_Categorys)()
@@ -103,9 +146,13 @@ Public Class DatabaseTests
     <Test>
     Public Sub CompanyInfoShowsTheRowAndTheDemoCannotSave()
         Dim main As Form1 = StartMain()
+        Sql("UPDATE CompanyInfo SET FaxNumber = NULL, Notes = 'Closed Sundays'")
         main.btnCompanyInfo.PerformClick()
         Dim info As Company_Info = Find(Of Company_Info)()
         Assert.That(info.tbSupplier.Text, [Is].EqualTo("My Company"))
+        Assert.That(info.tbFax.Text, [Is].Empty)
+        Assert.That(info.tbNotes.Text, [Is].EqualTo("Closed Sundays"))
+        Assert.That(Shown, [Is].Empty)
         Assert.That(info.btnUpdate.Enabled, [Is].False)
         Assert.That(info.Label2.Visible)
     End Sub

@@ -180,12 +180,50 @@ Public Class InventoryTests
         main.BarCode.Text = "100"
         Settle(main)
         Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("17"))
+        main.BarCode.Text = ""
+        Settle(main)
+        Assert.That(TodaysLog().Split({"Checked IN="}, StringSplitOptions.None), [Has].Length.EqualTo(2))
+        Assert.That(Shown, [Is].Empty)
         main.AutoIN.Checked = False
         main.BarCode.Text = ""
         main.AutoOUT.Checked = True
         main.BarCode.Text = "100"
         Settle(main)
         Assert.That(Pick(main, "100").TotalAvailable.Text, [Is].EqualTo("12"))
+    End Sub
+
+    ''' <summary>An unknown bar code, or a row that cannot be read whole, changes and logs nothing.</summary>
+    <Test>
+    Public Sub CheckInAndOutOfAnUnknownOrUnreadableItemWriteNothing()
+        Dim main As Form1 = StartMain()
+        AddItem(main, "100", "Hammer", "12")
+        main.QtyBox.Text = "5"
+        For Each click As Button In {main.tbnCheckIN, main.btnCheckOUT}
+            main.BarCode.Text = "999"
+            click.PerformClick()
+            Settle(main)
+        Next
+        Assert.That(Shown.Where(Function(s) s.Contains("No item has the bar code 999")).Count(), [Is].EqualTo(2))
+        Sql("UPDATE Inventory SET Manufacturer = NULL")
+        main.BarCode.Text = "100"
+        main.btnCheckOUT.PerformClick()
+        Settle(main)
+        Assert.That(Sql("SELECT TotalAvailable FROM Inventory"), [Is].EqualTo({"12"}))
+        Assert.That(TodaysLog(), Does.Not.Contain("Checked IN").And.Not.Contain("Checked OUT"))
+    End Sub
+
+    ''' <summary>Restore with no backup keeps Data.mdb; a backup with no Data.mdb keeps the old backup.</summary>
+    <Test>
+    Public Sub BackupAndRestoreKeepTheOnlyCopyWhenTheOtherIsMissing()
+        Dim main As Form1 = StartMain()
+        AddItem(main, "100", "Hammer", "12")
+        Answer("Yes")
+        main.MenuItem17.PerformClick()
+        Assert.That(Sql("SELECT ItemNumber FROM Inventory"), [Is].EqualTo({"100"}))
+        main.btnBackup.PerformClick()
+        File.Delete(Path.Combine(Folder, "Data.mdb"))
+        main.btnBackup.PerformClick()
+        Assert.That(File.Exists(Path.Combine(Folder, "Inventory Backup", "Inventory.mdb")))
     End Sub
 
     <Test>

@@ -100,6 +100,20 @@ Public Module Ui
         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
+    ''' <summary>Runs SQL on Data.mdb itself, as another program might, and returns each row's first column.</summary>
+    Public Function Sql(ByVal statement As String) As String()
+        Using db As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(Folder, "Data.mdb"))
+            db.Open()
+            Using command As New Mono.Data.Sqlite.SqliteCommand(statement, db), reader As Mono.Data.Sqlite.SqliteDataReader = command.ExecuteReader()
+                Dim values As New List(Of String)
+                Do While reader.Read()
+                    values.Add(Convert.ToString(reader(0)))
+                Loop
+                Return values.ToArray()
+            End Using
+        End Using
+    End Function
+
     Public Function TodaysLog() As String
         Return File.ReadAllText(Path.Combine(Folder, "Inventory Logs", Format(Now, "MM.dd.yyyy") & " InventoryLog.txt"))
     End Function

@@ -74,8 +74,9 @@ Partial Public Class Email
             objEmail.From.Name = tbFromName.Text
             objEmail.Recipients.Add("developer@contact.example", "Developer", Quiksoft.FreeSMTP.RecipientType.To)
             objEmail.Subject = tbSubject.Text & " Version=" & MyVersion
-            ' The same body text goes out as both an HTML part and a plain-text part.
-            objEmail.BodyParts.Add("<html><body>" & tbBody.Text & "</body></html>", Quiksoft.FreeSMTP.BodyPartFormat.HTML)
+            ' The same body text goes out as both an HTML part, escaped and with its line breaks
+            ' kept, and a plain-text part.
+            objEmail.BodyParts.Add("<html><body>" & Net.WebUtility.HtmlEncode(tbBody.Text).Replace(vbLf, "<br>") & "</body></html>", Quiksoft.FreeSMTP.BodyPartFormat.HTML)
             objEmail.BodyParts.Add(tbBody.Text, Quiksoft.FreeSMTP.BodyPartFormat.Text)
 
             If tbAttachments.Text = "" Then
@@ -145,7 +146,7 @@ Partial Public Class Email
         ' check and is only tested for existence when sending.
         colfiles = fileSystem.GetFile(tbAttachments.Text)
         ' An oversized file clears the path, so it cannot be sent.
-        If Format(colfiles.Size / 1024, "###.###.###") >= 12000 Then
+        If colfiles.Size / 1024 >= 12000 Then
             MsgBox("Attachment exceeds 12 MB size limit: " & Format(colfiles.Size / 1024, "###,###,###") & " KB")
             tbAttachments.Text = ""
         End If

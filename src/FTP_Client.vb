@@ -102,7 +102,9 @@ Public Class FTP_Client
                 ff.RemotePassword = tbPassW.Text 'enter your own password here
                 ff.RemotePort = tbPort.Text
 
-                ff.CreateDirectory(strEdd)
+                ' The folder is made under the remote folder, and a refused one goes to the Catch.
+                ff.ChangeDirectory(tbRemote.Text)
+                If Not ff.CreateDirectory(strEdd) Then Throw New IOException("Unable to add the folder.")
                 ff.CloseConnection()
                 ' The remote folder text and the new name are joined with no separator, e.g. "/" &
                 ' "Backup" shows "/Backup".
@@ -150,12 +152,12 @@ Public Class FTP_Client
 
                 If ff.DeleteFile(oldfile) Then
                     MessageBox.Show("File has been removed from FTP Site")
+                    w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
+                    w.WriteLine("File has been removed from FTP Site" & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
+                    w.Close()
                 Else
                     MessageBox.Show("Unable to remove file from FTP Site")
                 End If
-                w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
-                w.WriteLine("File has been removed from FTP Site" & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
-                w.Close()
                 ff.CloseConnection()
 
             Catch ex As Exception
@@ -194,12 +196,12 @@ Public Class FTP_Client
                 ff.RemotePort = tbPort.Text
                 If ff.RemoveDirectory(oldfolder) Then
                     MessageBox.Show("Directory has been removed")
+                    w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
+                    w.WriteLine("Directory has been removed from FTP Site" & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
+                    w.Close()
                 Else
                     MessageBox.Show("Unable to remove the directory.")
                 End If
-                w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
-                w.WriteLine("Directory has been removed from FTP Site" & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
-                w.Close()
                 ff.CloseConnection()
 
             Catch ex As Exception
@@ -227,9 +229,9 @@ Public Class FTP_Client
                 oldfile = InputBox(newf1)  'prompt To enter the file name to be renamed
                 newf2 = "Enter a new File name"
                 newfile = InputBox(newf2)  'prompt To enter renamed file name
-                ' Both prompts appear before this check, and only an empty old name stops the
+                ' Both prompts appear before this check, and an empty old or new name stops the
                 ' rename.
-                If oldfile = "" Then
+                If oldfile = "" Or newfile = "" Then
                     MsgBox("You must Enter a File Name to be Renamed")
                     Exit Sub
                 End If
@@ -241,10 +243,12 @@ Public Class FTP_Client
 
                 If ff.RenameFile(oldfile, newfile) Then
                     MessageBox.Show("File has been renamed")
+                    w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
+                    w.WriteLine("File has been renamed on FTP Server" & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
+                    w.Close()
+                Else
+                    MessageBox.Show("Unable to rename the file.")
                 End If
-                w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
-                w.WriteLine("File has been renamed on FTP Server" & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
-                w.Close()
                 ff.CloseConnection()
 
             Catch ex As Exception

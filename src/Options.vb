@@ -125,8 +125,8 @@ Public Class Options
             ' for SetValue to work.
             reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey( _
                 "SOFTWARE\MICROSOFT\WINDOWS\CURRENTVERSION\RUN", True)
-            ' The path is built from the current working directory at the moment Save is clicked.
-            fileName = Directory.GetCurrentDirectory().ToString() & "\Inventory.exe"
+            ' The path is built from the program's own folder, whatever the working directory is.
+            fileName = Application.StartupPath & "\Inventory.exe"
             reg.SetValue("Inventory.exe", fileName)
             reg.Close()
 

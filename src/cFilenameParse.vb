@@ -99,7 +99,7 @@ Public Class cFilenameParse
         Set(ByVal Value As String)
             msExt = Value
             msExtNoPeriod = msExt
-            If Trim(msExt) <> "" Then msExtWithPeriod = sPeriod & msExt
+            If Trim(msExt) <> "" Then msExtWithPeriod = sPeriod & msExt Else msExtWithPeriod = ""
         End Set
     End Property
 

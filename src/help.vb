@@ -23,8 +23,8 @@ Public Class Help
     Private Sub FileListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileListBox1.SelectedIndexChanged
         Dim count As Integer
         count = FileListBox1.SelectedIndex
-        If count = 0 Then
-            RichTextBox1.LoadFile(Application.StartupPath & "\Help\Welcome.rtf")
+        If count >= 0 Then
+            RichTextBox1.LoadFile(Application.StartupPath & "\Help\" & FileListBox1.Items(count))
         End If
     End Sub
 

@@ -39,8 +39,10 @@ Public Class HostsTests
         main.tbOptions.PerformClick()
         Dim opts As Options = Find(Of Options)()
         opts.Startup.Checked = True
+        Directory.SetCurrentDirectory(NewFolder())
         opts.Button1.PerformClick()
-        Assert.That(Registry.CurrentUser.OpenSubKey(RunKey).GetValue("Inventory.exe"), [Is].EqualTo(Directory.GetCurrentDirectory() & "\Inventory.exe"))
+        Directory.SetCurrentDirectory(Folder)
+        Assert.That(Registry.CurrentUser.OpenSubKey(RunKey).GetValue("Inventory.exe"), [Is].EqualTo(Folder & "\Inventory.exe"))
         main.tbOptions.PerformClick()
         opts = Find(Of Options)()
         Assert.That(opts.Startup.Checked)

@@ -94,6 +94,13 @@ Public Class ViewsTests
         help.RichTextBox1.Clear()
         help.FileListBox1.SelectedIndex = 0
         Assert.That(help.RichTextBox1.Text, Does.Contain("Check IN or Check OUT"))
+        Dim second As String = Path.Combine(Folder, "Help", "Zebra.rtf")
+        File.WriteAllText(second, "{\rtf1 Scanning a bar code.}")
+        main.MenuItem24.PerformClick()
+        help = Find(Of ZALSANOR.Help)()
+        help.FileListBox1.SelectedIndex = 1
+        File.Delete(second)
+        Assert.That(help.RichTextBox1.Text, Does.StartWith("Scanning a bar code."))
         main.MenuItem8.PerformClick()
         Dim about As AboutBox1 = Find(Of AboutBox1)()
         Assert.That(about.Label1.Text, [Is].EqualTo("Inventory" & vbCrLf & "Version 1.0.0"))

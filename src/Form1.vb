@@ -7,6 +7,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 Imports System.Data.Sql
+Imports ADODB
+Imports XPExplorerBar
+Imports System.IO.Path
+Imports System.Drawing.Imaging
+Imports System.Drawing.Printing
+Imports System.threading
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

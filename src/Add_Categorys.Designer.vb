@@ -25,7 +25,7 @@ Partial Public Class Add_Categorys
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents tbCategory As System.Windows.Forms.TextBox
     Friend WithEvents btnAddNew As System.Windows.Forms.Button
-    Friend WithEvents EmpNumber As System.Windows.Forms.ComboBox
+    Friend WithEvents EditCategory As System.Windows.Forms.ComboBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents tbdelete As System.Windows.Forms.Button
@@ -37,7 +37,7 @@ Partial Public Class Add_Categorys
         Me.tbdate = New System.Windows.Forms.TextBox
         Me.btnAddNew = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
-        Me.EmpNumber = New System.Windows.Forms.ComboBox
+        Me.EditCategory = New System.Windows.Forms.ComboBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.btnUpdate = New System.Windows.Forms.Button
         Me.tbdelete = New System.Windows.Forms.Button
@@ -97,12 +97,12 @@ Partial Public Class Add_Categorys
         Me.Button2.TabIndex = 7
         Me.Button2.Text = "Close"
         '
-        'EmpNumber
+        'EditCategory
         '
-        Me.EmpNumber.Location = New System.Drawing.Point(104, 8)
-        Me.EmpNumber.Name = "EmpNumber"
-        Me.EmpNumber.Size = New System.Drawing.Size(168, 21)
-        Me.EmpNumber.TabIndex = 1
+        Me.EditCategory.Location = New System.Drawing.Point(104, 8)
+        Me.EditCategory.Name = "EditCategory"
+        Me.EditCategory.Size = New System.Drawing.Size(168, 21)
+        Me.EditCategory.TabIndex = 1
         '
         'Label11
         '
@@ -147,7 +147,7 @@ Partial Public Class Add_Categorys
         Me.Controls.Add(Me.tbdelete)
         Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.Label11)
-        Me.Controls.Add(Me.EmpNumber)
+        Me.Controls.Add(Me.EditCategory)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.btnAddNew)
         Me.Controls.Add(Me.Label16)

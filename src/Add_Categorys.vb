@@ -33,7 +33,7 @@ Partial Public Class Add_Categorys
         Try
             ' The date is stored as text in MM/dd/yyyy form, not as a date value.
             tbdate.Text = Format(Now(), "MM/dd/yyyy")
-            Dim EMPName As String = EmpNumber.SelectedItem
+            Dim CategoryName As String = EditCategory.SelectedItem
 
             ' Text plus 1 adds numerically, so a highest ID of 3 gives the new ID 4. This relies on
             ' load_Categorys having filled the box; an empty box throws and is logged.
@@ -106,7 +106,7 @@ Partial Public Class Add_Categorys
         Dim count As Integer = -1
         Dim i As Integer = 0
         Dim s As String = Nothing
-        EmpNumber.Items.Clear()
+        EditCategory.Items.Clear()
         Dim cn As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Application.StartupPath & "\Data.mdb")
         statement = "SELECT Category FROM Categorys ORDER BY Category Asc"
         Dim cmd As New OleDbCommand(statement, cn)
@@ -121,7 +121,7 @@ Partial Public Class Add_Categorys
                 For i = 0 To dr.FieldCount - 1
                     s = dr(i)
                 Next
-                EmpNumber.Items.Add(s)
+                EditCategory.Items.Add(s)
                 count = count + 1
             End While
         Catch ex As Exception
@@ -138,7 +138,7 @@ Partial Public Class Add_Categorys
 
         Try
             tbdate.Text = Format(Now(), "MM/dd/yyyy")
-            Dim EMPName As String = EmpNumber.SelectedItem
+            Dim CategoryName As String = EditCategory.SelectedItem
 
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
 
@@ -152,7 +152,7 @@ Partial Public Class Add_Categorys
             cmd.Parameters.AddWithValue("@DateStamp", tbdate.Text)
             ' With nothing selected, the WHERE matches only rows whose Category is an empty
             ' string.
-            cmd.Parameters.AddWithValue("@OldCategory", If(EMPName, ""))
+            cmd.Parameters.AddWithValue("@OldCategory", If(CategoryName, ""))
 
             icount = cmd.ExecuteNonQuery
             cn.Close()
@@ -173,7 +173,7 @@ Partial Public Class Add_Categorys
     End Sub
 
     Private Sub tbdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbdelete.Click
-        Dim EMPName As String = EmpNumber.SelectedItem
+        Dim CategoryName As String = EditCategory.SelectedItem
 
         Try
 
@@ -185,7 +185,7 @@ Partial Public Class Add_Categorys
 
             cmd = New OleDbCommand(str, cn)
             ' Matching is by name, so this deletes every row with that Category.
-            cmd.Parameters.AddWithValue("@Category", If(EMPName, ""))
+            cmd.Parameters.AddWithValue("@Category", If(CategoryName, ""))
 
             icount = cmd.ExecuteNonQuery
             cn.Close()
@@ -193,7 +193,7 @@ Partial Public Class Add_Categorys
             MessageBox.Show("EMP Deleted " & icount)
 
             tbdate.Text = Format(Now(), "MM/dd/yyyy")
-            EmpNumber.Text = ""
+            EditCategory.Text = ""
             tbCategory.Text = ""
             ItemLoad()
             load_Categorys()
@@ -208,17 +208,17 @@ Partial Public Class Add_Categorys
         cn.Close()
     End Sub
 
-    Private Sub EmpNumber_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmpNumber.SelectedIndexChanged
+    Private Sub EditCategory_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditCategory.SelectedIndexChanged
         Try
 
-            Dim EMPName As String = EmpNumber.SelectedItem
+            Dim CategoryName As String = EditCategory.SelectedItem
 
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
 
             cn.Open()
 
             cmd = New OleDbCommand("select * from Categorys WHERE Category =?", cn)
-            cmd.Parameters.AddWithValue("@Category", If(EMPName, ""))
+            cmd.Parameters.AddWithValue("@Category", If(CategoryName, ""))
 
             dr = cmd.ExecuteReader()
 

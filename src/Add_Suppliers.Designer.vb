@@ -37,7 +37,7 @@ Partial Class Add_Suppliers
     Friend WithEvents tbNotes As System.Windows.Forms.TextBox
     Friend WithEvents tbAddress As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents EmpNumber As System.Windows.Forms.ComboBox
+    Friend WithEvents EditSupplier As System.Windows.Forms.ComboBox
     Friend WithEvents tbContactTitle As System.Windows.Forms.TextBox
     Friend WithEvents tbPostal As System.Windows.Forms.TextBox
     Friend WithEvents tbContact As System.Windows.Forms.TextBox
@@ -84,7 +84,7 @@ Partial Class Add_Suppliers
         Me.Button2 = New System.Windows.Forms.Button
         Me.btnAddNew = New System.Windows.Forms.Button
         Me.Label11 = New System.Windows.Forms.Label
-        Me.EmpNumber = New System.Windows.Forms.ComboBox
+        Me.EditSupplier = New System.Windows.Forms.ComboBox
         Me.btnPrint = New System.Windows.Forms.Button
         Me.tbIDNum1 = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
@@ -373,12 +373,12 @@ Partial Class Add_Suppliers
         Me.Label11.Text = "Edit Supplier"
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'EmpNumber
+        'EditSupplier
         '
-        Me.EmpNumber.Location = New System.Drawing.Point(96, 0)
-        Me.EmpNumber.Name = "EmpNumber"
-        Me.EmpNumber.Size = New System.Drawing.Size(224, 21)
-        Me.EmpNumber.TabIndex = 1
+        Me.EditSupplier.Location = New System.Drawing.Point(96, 0)
+        Me.EditSupplier.Name = "EditSupplier"
+        Me.EditSupplier.Size = New System.Drawing.Size(224, 21)
+        Me.EditSupplier.TabIndex = 1
         '
         'btnPrint
         '
@@ -405,7 +405,7 @@ Partial Class Add_Suppliers
         Me.Controls.Add(Me.tbIDNum1)
         Me.Controls.Add(Me.btnPrint)
         Me.Controls.Add(Me.Label11)
-        Me.Controls.Add(Me.EmpNumber)
+        Me.Controls.Add(Me.EditSupplier)
         Me.Controls.Add(Me.tbdelete)
         Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.Button2)

@@ -66,7 +66,7 @@ Public Class Add_Suppliers
 
         ' Cleared first because this runs again after every add, update and delete. Without it the
         ' names would repeat.
-        EmpNumber.Items.Clear()
+        EditSupplier.Items.Clear()
 
         Dim comm As OleDbCommand
         Dim reader As OleDbDataReader
@@ -82,7 +82,7 @@ Public Class Add_Suppliers
                 For i = 0 To reader.FieldCount - 1
                     s = reader(i)
                 Next
-                EmpNumber.Items.Add(s)
+                EditSupplier.Items.Add(s)
                 count += 1
             Loop
         Catch ex As Exception
@@ -101,7 +101,7 @@ Public Class Add_Suppliers
             ' The box keeps the highest ID, and it is reloaded from MAX(ID) only when the insert
             ' succeeds.
             Dim NewID As Integer = CDbl(tbIDNum1.Text) + 1
-            Dim a As String = Me.EmpNumber.SelectedItem
+            Dim a As String = Me.EditSupplier.SelectedItem
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
             ' OLE DB binds "?" placeholders by position, not by name. The 14 parameters below must
@@ -141,7 +141,7 @@ Public Class Add_Suppliers
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         Try
-            Dim a As String = Me.EmpNumber.SelectedItem
+            Dim a As String = Me.EditSupplier.SelectedItem
 
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
@@ -184,7 +184,7 @@ Public Class Add_Suppliers
     
     Private Sub tbdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbdelete.Click
         Try
-            Dim a As String = Me.EmpNumber.SelectedItem
+            Dim a As String = Me.EditSupplier.SelectedItem
 
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
@@ -196,7 +196,7 @@ Public Class Add_Suppliers
             icount = cmd.ExecuteNonQuery
             cn.Close()
             MessageBox.Show("EMP Deleted " & icount)
-            EmpNumber.Text = ""
+            EditSupplier.Text = ""
             Me.tbSupplier.Text = ""
             Me.tbContact.Text = ""
             Me.tbContactTitle.Text = ""
@@ -222,10 +222,10 @@ Public Class Add_Suppliers
         Close()
     End Sub
 
-    Private Sub EmpNumber_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmpNumber.SelectedIndexChanged
+    Private Sub EditSupplier_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditSupplier.SelectedIndexChanged
         Try
             Dim a As String
-            a = Me.EmpNumber.SelectedItem
+            a = Me.EditSupplier.SelectedItem
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
             cmd = New OleDbCommand("select * from Suppliers WHERE SupplierName =?", cn)

@@ -29,7 +29,7 @@ Partial Class Company_Info
     Friend WithEvents tbNotes As System.Windows.Forms.TextBox
     Friend WithEvents tbAddress As System.Windows.Forms.TextBox
     Friend WithEvents tbPostal As System.Windows.Forms.TextBox
-    Friend WithEvents tbSupplier As System.Windows.Forms.TextBox
+    Friend WithEvents tbCompanyName As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents btnPrint As System.Windows.Forms.Button
     'Required by the Windows Form Designer
@@ -51,7 +51,7 @@ Partial Class Company_Info
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.tbCity = New System.Windows.Forms.TextBox()
-        Me.tbSupplier = New System.Windows.Forms.TextBox()
+        Me.tbCompanyName = New System.Windows.Forms.TextBox()
         Me.tbPostal = New System.Windows.Forms.TextBox()
         Me.tbFax = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -159,13 +159,13 @@ Partial Class Company_Info
         Me.tbCity.TabIndex = 6
         Me.tbCity.Text = ""
         '
-        'tbSupplier
+        'tbCompanyName
         '
-        Me.tbSupplier.Location = New System.Drawing.Point(96, 8)
-        Me.tbSupplier.Name = "tbSupplier"
-        Me.tbSupplier.Size = New System.Drawing.Size(224, 20)
-        Me.tbSupplier.TabIndex = 2
-        Me.tbSupplier.Text = ""
+        Me.tbCompanyName.Location = New System.Drawing.Point(96, 8)
+        Me.tbCompanyName.Name = "tbCompanyName"
+        Me.tbCompanyName.Size = New System.Drawing.Size(224, 20)
+        Me.tbCompanyName.TabIndex = 2
+        Me.tbCompanyName.Text = ""
         '
         'tbPostal
         '
@@ -274,7 +274,7 @@ Partial Class Company_Info
         Me.Controls.Add(Me.tbState)
         Me.Controls.Add(Me.tbPhone)
         Me.Controls.Add(Me.tbCity)
-        Me.Controls.Add(Me.tbSupplier)
+        Me.Controls.Add(Me.tbCompanyName)
         Me.Controls.Add(Me.tbPostal)
         Me.Controls.Add(Me.tbFax)
         Me.Controls.Add(Me.Label6)

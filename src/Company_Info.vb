@@ -37,7 +37,7 @@ Public Class Company_Info
     <DllImport("gdi32.dll", EntryPoint:="BitBlt", CharSet:=CharSet.Auto, SetLastError:=True)> _
     Private Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
     End Function
-    Private Sub Add_Suppliers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Company_Info_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         load_Company()
         Call LoadKey()
     End Sub
@@ -52,7 +52,7 @@ Public Class Company_Info
             ' match 1 to 9. With several rows the last one read fills the boxes; with none, they
             ' keep their text. An empty (null) column gives an empty box.
             Do While dr.Read()
-                tbSupplier.Text = dr.Item(1).ToString()
+                tbCompanyName.Text = dr.Item(1).ToString()
                 tbAddress.Text = dr.Item(2).ToString()
                 tbCity.Text = dr.Item(3).ToString()
                 tbPostal.Text = dr.Item(4).ToString()
@@ -87,7 +87,7 @@ Public Class Company_Info
             str = "UPDATE CompanyInfo SET CompanyName = ?, Address = ?, City = ?, PostalCode = ?, StateOrProvince = ?, Country = ?, PhoneNumber = ?, FaxNumber = ?, Notes = ?"
 
             cmd = New OleDb.OleDbCommand(str, cn)
-            cmd.Parameters.AddWithValue("@CompanyName", tbSupplier.Text)
+            cmd.Parameters.AddWithValue("@CompanyName", tbCompanyName.Text)
             cmd.Parameters.AddWithValue("@Address", tbAddress.Text)
             cmd.Parameters.AddWithValue("@City", tbCity.Text)
             cmd.Parameters.AddWithValue("@PostalCode", tbPostal.Text)

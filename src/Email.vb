@@ -53,7 +53,7 @@ Partial Public Class Email
         tbBody.Text = r.ReadToEnd
         r.Close()
     End Sub
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub Email_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Errors are ignored so that saving the draft can never block closing.
         On Error Resume Next
         w = New System.IO.StreamWriter(Application.StartupPath & "\lastEmail.txt")

@@ -17,7 +17,7 @@ Partial Class FTP_Client
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Friend WithEvents tbnUpload As System.Windows.Forms.Button
+    Friend WithEvents btnUpload As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -35,7 +35,7 @@ Partial Class FTP_Client
     Friend WithEvents question1 As System.Windows.Forms.Label
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents brnExit As System.Windows.Forms.MenuItem
+    Friend WithEvents btnExit As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
     Friend WithEvents btnAddF As System.Windows.Forms.MenuItem
     Friend WithEvents btnDeleteF As System.Windows.Forms.MenuItem
@@ -44,7 +44,7 @@ Partial Class FTP_Client
     Friend WithEvents btnRenam As System.Windows.Forms.MenuItem
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(FTP_Client))
-        Me.tbnUpload = New System.Windows.Forms.Button
+        Me.btnUpload = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -62,7 +62,7 @@ Partial Class FTP_Client
         Me.question1 = New System.Windows.Forms.Label
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.brnExit = New System.Windows.Forms.MenuItem
+        Me.btnExit = New System.Windows.Forms.MenuItem
         Me.MenuItem3 = New System.Windows.Forms.MenuItem
         Me.btnAddF = New System.Windows.Forms.MenuItem
         Me.btnDelFolder = New System.Windows.Forms.MenuItem
@@ -71,14 +71,14 @@ Partial Class FTP_Client
         Me.btnRenam = New System.Windows.Forms.MenuItem
         Me.SuspendLayout()
         '
-        'tbnUpload
+        'btnUpload
         '
-        Me.tbnUpload.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.tbnUpload.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.tbnUpload.Location = New System.Drawing.Point(72, 136)
-        Me.tbnUpload.Name = "tbnUpload"
-        Me.tbnUpload.TabIndex = 0
-        Me.tbnUpload.Text = "Upload"
+        Me.btnUpload.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnUpload.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnUpload.Location = New System.Drawing.Point(72, 136)
+        Me.btnUpload.Name = "btnUpload"
+        Me.btnUpload.TabIndex = 0
+        Me.btnUpload.Text = "Upload"
         '
         'btnClose
         '
@@ -219,13 +219,13 @@ Partial Class FTP_Client
         'MenuItem1
         '
         Me.MenuItem1.Index = 0
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.brnExit})
+        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.btnExit})
         Me.MenuItem1.Text = "File"
         '
-        'brnExit
+        'btnExit
         '
-        Me.brnExit.Index = 0
-        Me.brnExit.Text = "Exit"
+        Me.btnExit.Index = 0
+        Me.btnExit.Text = "Exit"
         '
         'MenuItem3
         '
@@ -277,7 +277,7 @@ Partial Class FTP_Client
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btnClose)
-        Me.Controls.Add(Me.tbnUpload)
+        Me.Controls.Add(Me.btnUpload)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Menu = Me.MainMenu1
         Me.Name = "FTP_Client"

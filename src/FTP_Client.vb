@@ -30,15 +30,15 @@ Public Class FTP_Client
         tbLocalF.Text = Application.StartupPath & "\" & "Data.mdb"
     End Sub
 
-    Private Sub tbnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbnUpload.Click
-        Call TestFTP()
+    Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
+        Call Upload()
     End Sub
 
     ''' <summary>
     ''' Order matters: log in, change to the remote folder, switch to binary, then upload. If Login
     ''' returns False, it leaves with no message and no log line.
     ''' </summary>
-    Protected Sub TestFTP()
+    Protected Sub Upload()
 
         Try 'Dimension FTP object
             ff = New FTP.clsFTP
@@ -290,7 +290,7 @@ Public Class FTP_Client
     End Sub
 
     Sub log()
-        ' Log failures are ignored here, so a logging error cannot reach the catch in TestFTP
+        ' Log failures are ignored here, so a logging error cannot reach the catch in Upload
         ' after a successful upload, and the connection is still closed.
         On Error Resume Next
         w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
@@ -307,7 +307,7 @@ Public Class FTP_Client
         Me.Close()
     End Sub
 
-    Private Sub brnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles brnExit.Click
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 

@@ -72,13 +72,13 @@ Partial Public Class Form1
     ''' because it also runs inside handlers that are still using cn.
     ''' </summary>
     Public Sub ItemLoad()
-        EmpNumber.Items.Clear()
+        EditItem.Items.Clear()
         Dim dBcon As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Application.StartupPath & "\Data.mdb")
         Dim dBcmd As New OleDbCommand("SELECT ItemNumber FROM Inventory ORDER BY ItemNumber Asc", dBcon)
         dBcon.Open()
         Dim r As OleDbDataReader = dBcmd.ExecuteReader
         While r.Read()
-            EmpNumber.Items.Add(CStr(r(0)))
+            EditItem.Items.Add(CStr(r(0)))
         End While
         dBcon.Close()
     End Sub
@@ -117,7 +117,7 @@ Partial Public Class Form1
             icount = cmd.ExecuteNonQuery()
             StatusBarPanel3.Text = "Items Added " & icount
             ' The log reads tbSK and Description, so it runs before the form is cleared.
-            log3()
+            Addlog()
             btnclearF.PerformClick()
         Catch ex As Exception
             MessageBox.Show(vbCrLf & ex.Message, "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -132,7 +132,7 @@ Partial Public Class Form1
         cn.Close()
     End Sub
 
-    Public Sub log3()
+    Public Sub Addlog()
         On Error Resume Next
         w = IO.File.AppendText(Application.StartupPath & "\Inventory Logs\" & Format(Now, "MM.dd.yyyy") & " InventoryLog.txt")
         w.WriteLine("Inventory Item Added By " & PCUser & ": " & "SN#=" & tbSK.Text & " " & "Description=" & Description.Text & " NumberOFItems=" & TotalAvailable.Text & " TimeStamp=" & Format(Now, "hh:mm:ss:tt"))

@@ -51,7 +51,7 @@ Partial Public Class Form1
         Me.Supplier1 = New System.Windows.Forms.ComboBox
         Me.Label12 = New System.Windows.Forms.Label
         Me.Label11 = New System.Windows.Forms.Label
-        Me.EmpNumber = New System.Windows.Forms.ComboBox
+        Me.EditItem = New System.Windows.Forms.ComboBox
         Me.Label10 = New System.Windows.Forms.Label
         Me.Label9 = New System.Windows.Forms.Label
         Me.Label8 = New System.Windows.Forms.Label
@@ -121,7 +121,7 @@ Partial Public Class Form1
         Me.tbOptions = New System.Windows.Forms.MenuItem
         Me.MenuItem23 = New System.Windows.Forms.MenuItem
         Me.btnInveReport = New System.Windows.Forms.MenuItem
-        Me.brnSuppReport = New System.Windows.Forms.MenuItem
+        Me.btnSuppReport = New System.Windows.Forms.MenuItem
         Me.btnCatReport = New System.Windows.Forms.MenuItem
         Me.MenuItem7 = New System.Windows.Forms.MenuItem
         Me.MenuItem24 = New System.Windows.Forms.MenuItem
@@ -175,7 +175,7 @@ Partial Public Class Form1
         Me.GroupBox1.Controls.Add(Me.Supplier1)
         Me.GroupBox1.Controls.Add(Me.Label12)
         Me.GroupBox1.Controls.Add(Me.Label11)
-        Me.GroupBox1.Controls.Add(Me.EmpNumber)
+        Me.GroupBox1.Controls.Add(Me.EditItem)
         Me.GroupBox1.Controls.Add(Me.Label10)
         Me.GroupBox1.Controls.Add(Me.Label9)
         Me.GroupBox1.Controls.Add(Me.Label8)
@@ -366,12 +366,12 @@ Partial Public Class Form1
         Me.Label11.Text = "Edit Item"
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'EmpNumber
+        'EditItem
         '
-        Me.EmpNumber.Location = New System.Drawing.Point(96, 16)
-        Me.EmpNumber.Name = "EmpNumber"
-        Me.EmpNumber.Size = New System.Drawing.Size(168, 21)
-        Me.EmpNumber.TabIndex = 1
+        Me.EditItem.Location = New System.Drawing.Point(96, 16)
+        Me.EditItem.Name = "EditItem"
+        Me.EditItem.Size = New System.Drawing.Size(168, 21)
+        Me.EditItem.TabIndex = 1
         '
         'Label10
         '
@@ -903,7 +903,7 @@ Partial Public Class Form1
         'MenuItem23
         '
         Me.MenuItem23.Index = 2
-        Me.MenuItem23.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.btnInveReport, Me.brnSuppReport, Me.btnCatReport})
+        Me.MenuItem23.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.btnInveReport, Me.btnSuppReport, Me.btnCatReport})
         Me.MenuItem23.Text = "&Reports"
         '
         'btnInveReport
@@ -911,10 +911,10 @@ Partial Public Class Form1
         Me.btnInveReport.Index = 0
         Me.btnInveReport.Text = "Inventory"
         '
-        'brnSuppReport
+        'btnSuppReport
         '
-        Me.brnSuppReport.Index = 1
-        Me.brnSuppReport.Text = "Suppliers"
+        Me.btnSuppReport.Index = 1
+        Me.btnSuppReport.Text = "Suppliers"
         '
         'btnCatReport
         '

@@ -12,19 +12,19 @@ Partial Public Class Form1
     ''' dropdown. Columns are read by position, so dr(1) to dr(15) must stay in the table's column
     ''' order; column 0 is never shown.
     ''' </summary>
-    Private Sub EmpNumber_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmpNumber.SelectedIndexChanged
-        Dim EmpSelect As String
+    Private Sub EditItem_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditItem.SelectedIndexChanged
+        Dim ItemSelect As String
         Dim Category As String
         Dim Supplier As String
 
         Try
-            EmpSelect = CType(EmpNumber.SelectedItem, String)
+            ItemSelect = CType(EditItem.SelectedItem, String)
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
             cmd = New OleDbCommand("select * from Inventory WHERE ItemNumber = ?", cn)
             ' No selection is bound as an empty string, so the query only matches a row stored
             ' with an empty ItemNumber.
-            cmd.Parameters.AddWithValue("@ItemNumber", If(EmpSelect, ""))
+            cmd.Parameters.AddWithValue("@ItemNumber", If(ItemSelect, ""))
             dr = cmd.ExecuteReader
             ' If several rows share the item number, the last one read wins; if none match, the
             ' text boxes keep what they held before.
@@ -227,7 +227,7 @@ End Sub
     ''' </summary>
     Sub Delete()
         Dim selectedOption As String
-        selectedOption = CType(EmpNumber.SelectedItem, String)
+        selectedOption = CType(EditItem.SelectedItem, String)
         Try
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
@@ -238,7 +238,7 @@ End Sub
             icount = cmd.ExecuteNonQuery()
             StatusBarPanel3.Text = "Items Deleted " & icount
             ' The log runs before the fields are cleared, because it reads tbSK and Description.
-            log1()
+            Deletelog()
             ' ReloadInven reloads the lists once and then stops itself.
             ReloadInven.Enabled = True
             btnclearF.PerformClick()
@@ -257,7 +257,7 @@ End Sub
     ''' <summary>
     ''' Appends a delete entry to the current day's inventory log.
     ''' </summary>
-    Public Sub log1()
+    Public Sub Deletelog()
         On Error Resume Next
         ' Today's month.day.year is part of the file name, so each calendar day gets its own file
         ' and a new one starts after midnight.
@@ -280,7 +280,7 @@ End Sub
             ' The date is set to today before it is bound, so DateStamp always records the day of
             ' the update.
             tbdate.Text = Format(Now, "MM/dd/yyyy")
-            selectedOption2 = CType(EmpNumber.SelectedItem, String)
+            selectedOption2 = CType(EditItem.SelectedItem, String)
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
             str = "UPDATE Inventory SET ItemNumber = ?, Description = ?, TotalAvailable = ?, Category = ?, Manufacturer = ?, Supplier = ?, Cost = ?, AvgCost = ?, UnitOfMeasure = ?, ReorderQty = ?, AltltemNumber = ?, ListPrice = ?, MinStockLevel = ?, MaxStockLevel = ?, DateStamp = ? WHERE ItemNumber = ?"
@@ -309,7 +309,7 @@ End Sub
             StatusBarPanel3.Text = "Updates Saved " & icount
             ' The log runs before the clear, because it reads tbSK and Description while they
             ' still hold the saved values.
-            log2()
+            Updatelog()
             btnclearF.PerformClick()
             ReloadInven.Enabled = True
         Catch ex As Exception
@@ -324,7 +324,7 @@ End Sub
         cn.Close()
     End Sub
 
-    Public Sub log2()
+    Public Sub Updatelog()
         On Error Resume Next
         w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & Format(Now, "MM.dd.yyyy") & " InventoryLog.txt")
         w.WriteLine("Inventory Item Updated By " & PCUser & ": " & "SN#=" & tbSK.Text & " " & "Description=" & Description.Text & " NumberOFItems=" & icount.ToString() & " TimeStamp=" & Format(Now, "hh:mm:ss:tt"))
@@ -497,7 +497,7 @@ End Sub
     End Sub
     
 
-    Private Sub brnSuppReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles brnSuppReport.Click
+    Private Sub btnSuppReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuppReport.Click
         Dim P As New Print_Report
         Dim CR As New CrystalReport3
         P.CrystalReportViewer1.ReportSource = CR

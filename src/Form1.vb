@@ -125,7 +125,7 @@ Partial Public Class Form1
     Friend WithEvents tbIDCount As System.Windows.Forms.TextBox
     Friend WithEvents btnCatReport As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
-    Friend WithEvents brnSuppReport As System.Windows.Forms.MenuItem
+    Friend WithEvents btnSuppReport As System.Windows.Forms.MenuItem
     Friend WithEvents btnInveReport As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem23 As System.Windows.Forms.MenuItem
     Friend WithEvents ReloadInven As System.Windows.Forms.Timer
@@ -145,7 +145,7 @@ Partial Public Class Form1
     Friend WithEvents MenuItem22 As System.Windows.Forms.MenuItem
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents MenuItem20 As System.Windows.Forms.MenuItem
-    Friend WithEvents EmpNumber As System.Windows.Forms.ComboBox
+    Friend WithEvents EditItem As System.Windows.Forms.ComboBox
     Friend WithEvents btnViewCat As System.Windows.Forms.MenuItem
     Friend WithEvents btnViewSupp As System.Windows.Forms.MenuItem
     Friend WithEvents question1 As System.Windows.Forms.Label

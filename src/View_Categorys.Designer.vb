@@ -18,7 +18,7 @@ Partial Class View_Categorys
     'Do not modify it using the code editor.
     Friend WithEvents MainMenu_App As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem_File As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem_File_print As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem_File_Exit As System.Windows.Forms.MenuItem
     Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
     Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
     Friend WithEvents Button1 As System.Windows.Forms.Button
@@ -29,7 +29,7 @@ Partial Class View_Categorys
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(View_Categorys))
         Me.MainMenu_App = New System.Windows.Forms.MainMenu
         Me.MenuItem_File = New System.Windows.Forms.MenuItem
-        Me.MenuItem_File_print = New System.Windows.Forms.MenuItem
+        Me.MenuItem_File_Exit = New System.Windows.Forms.MenuItem
         Me.PageSetupDialog1 = New System.Windows.Forms.PageSetupDialog
         Me.PrintPreviewDialog1 = New System.Windows.Forms.PrintPreviewDialog
         Me.Button1 = New System.Windows.Forms.Button
@@ -46,13 +46,13 @@ Partial Class View_Categorys
         'MenuItem_File
         '
         Me.MenuItem_File.Index = 0
-        Me.MenuItem_File.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.btnPrint, Me.MenuItem2, Me.MenuItem_File_print})
+        Me.MenuItem_File.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.btnPrint, Me.MenuItem2, Me.MenuItem_File_Exit})
         Me.MenuItem_File.Text = "&File"
         '
-        'MenuItem_File_print
+        'MenuItem_File_Exit
         '
-        Me.MenuItem_File_print.Index = 2
-        Me.MenuItem_File_print.Text = "Exit"
+        Me.MenuItem_File_Exit.Index = 2
+        Me.MenuItem_File_Exit.Text = "Exit"
         '
         'PrintPreviewDialog1
         '

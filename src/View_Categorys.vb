@@ -18,7 +18,7 @@ Public Class View_Categorys
     Dim connectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;"
     Dim sql As String = String.Empty
     Private ds As DataSet
-    Private Sub View_Time_Sheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub View_Categorys_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Select1 is public but reassigned on every load, overwriting any value set beforehand.
         Select1 = "SELECT * FROM Categorys ORDER BY Category"
@@ -50,8 +50,7 @@ Public Class View_Categorys
         Me.Close()
     End Sub
 
-    Private Sub MenuItem_File_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_File_print.Click
-        ' Despite its name, this handler backs the File menu's Exit item.
+    Private Sub MenuItem_File_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_File_Exit.Click
         Me.Close()
     End Sub
 

@@ -22,7 +22,7 @@ Partial Public Class XML_Export
     Private m_DataSet As DataSet
     Private m_SelectParams As New List(Of String)
 
-    Private Sub Select_Report_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub XML_Export_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The single date defaults to yesterday, and the range defaults to yesterday through
         ' today. Both use the MM/dd/yyyy format given in the help messages.
         tbDate.Text = Format(Now().AddDays(-1), "MM/dd/yyyy")

@@ -50,18 +50,18 @@ Public Class DatabaseTests
         cats.btnAddNew.PerformClick()
         cats.tbCategory.Text = "Paint"
         cats.btnAddNew.PerformClick()
-        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Paint", "Tools"}))
-        cats.EmpNumber.SelectedItem = "Tools"
+        Assert.That(cats.EditCategory.Items, [Is].EqualTo({"Paint", "Tools"}))
+        cats.EditCategory.SelectedItem = "Tools"
         Assert.That(cats.tbCategory.Text, [Is].EqualTo("Tools"))
         Assert.That(cats.tbdate.Text, [Is].EqualTo(Format(Now, "MM/dd/yyyy")))
         cats.tbCategory.Text = "Hand Tools"
         cats.btnUpdate.PerformClick()
-        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Hand Tools", "Paint"}))
+        Assert.That(cats.EditCategory.Items, [Is].EqualTo({"Hand Tools", "Paint"}))
         main.btnRefreshCat.PerformClick()
         Assert.That(main.Category1.Items, [Is].EqualTo({"Hand Tools", "Paint"}))
-        cats.EmpNumber.SelectedItem = "Paint"
+        cats.EditCategory.SelectedItem = "Paint"
         cats.tbdelete.PerformClick()
-        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Hand Tools"}))
+        Assert.That(cats.EditCategory.Items, [Is].EqualTo({"Hand Tools"}))
         Assert.That(Shown, [Is].EqualTo({"Updates Saved 1", "Updates Saved 1", "Updates Saved 1", "EMP Deleted 1"}))
     End Sub
 
@@ -73,12 +73,12 @@ Public Class DatabaseTests
         AddSupplier(main, "Acme")
         AddSupplier(main, "Bolts Ltd")
         Dim cats As Add_Categorys = Open(Of Add_Categorys)()
-        cats.EmpNumber.SelectedItem = "Tools"
+        cats.EditCategory.SelectedItem = "Tools"
         cats.tbdelete.PerformClick()
         cats.tbCategory.Text = "Glue"
         cats.btnAddNew.PerformClick()
         Dim sup As Add_Suppliers = Open(Of Add_Suppliers)()
-        sup.EmpNumber.SelectedItem = "Acme"
+        sup.EditSupplier.SelectedItem = "Acme"
         sup.tbdelete.PerformClick()
         sup.tbSupplier.Text = "Nails Inc"
         sup.btnAddNew.PerformClick()
@@ -114,7 +114,7 @@ Public Class DatabaseTests
         Dim cats As Add_Categorys = Open(Of Add_Categorys)()
         cats.tbdelete.PerformClick()
         Assert.That(Shown.Last(), [Is].EqualTo("EMP Deleted 0"))
-        Assert.That(cats.EmpNumber.Items, [Is].EqualTo({"Tools"}))
+        Assert.That(cats.EditCategory.Items, [Is].EqualTo({"Tools"}))
     End Sub
 
     <Test>
@@ -128,18 +128,18 @@ Public Class DatabaseTests
         Next
         sup.btnAddNew.PerformClick()
         Assert.That(boxes.All(Function(b) b.Text = ""))
-        sup.EmpNumber.SelectedItem = "value0"
+        sup.EditSupplier.SelectedItem = "value0"
         Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, 13).Select(Function(i) "value" & i)))
         sup.tbSupplier.Text = "Acme"
         sup.tbCity.Text = "Springfield"
         sup.btnUpdate.PerformClick()
-        sup.EmpNumber.SelectedItem = "Acme"
+        sup.EditSupplier.SelectedItem = "Acme"
         Assert.That(sup.tbCity.Text, [Is].EqualTo("Springfield"))
         Assert.That(sup.tbNotes.Text, [Is].EqualTo("value12"))
         main.btnRefreshSup.PerformClick()
         Assert.That(main.Supplier1.Items, [Is].EqualTo({"Acme"}))
         sup.tbdelete.PerformClick()
-        Assert.That(sup.EmpNumber.Items, [Is].Empty)
+        Assert.That(sup.EditSupplier.Items, [Is].Empty)
         Assert.That(Shown, [Is].EqualTo({"Updates Saved 1", "Updates Saved 1", "EMP Deleted 1"}))
     End Sub
 
@@ -149,7 +149,7 @@ Public Class DatabaseTests
         Sql("UPDATE CompanyInfo SET FaxNumber = NULL, Notes = 'Closed Sundays'")
         main.btnCompanyInfo.PerformClick()
         Dim info As Company_Info = Find(Of Company_Info)()
-        Assert.That(info.tbSupplier.Text, [Is].EqualTo("My Company"))
+        Assert.That(info.tbCompanyName.Text, [Is].EqualTo("My Company"))
         Assert.That(info.tbFax.Text, [Is].Empty)
         Assert.That(info.tbNotes.Text, [Is].EqualTo("Closed Sundays"))
         Assert.That(Shown, [Is].Empty)

@@ -18,7 +18,7 @@ Public Class InventoryTests
     End Sub
 
     Private Shared Function Pick(ByVal main As Form1, ByVal barcode As String) As Form1
-        main.EmpNumber.SelectedItem = barcode
+        main.EditItem.SelectedItem = barcode
         Return main
     End Function
 
@@ -39,7 +39,7 @@ Public Class InventoryTests
         AddItem(main, "100", "Hammer", "12")
         main.Category1.SelectedItem = "Tools"
         AddItem(main, "200", "Saw", "3")
-        Assert.That(main.EmpNumber.Items, [Is].EqualTo({"100", "200"}))
+        Assert.That(main.EditItem.Items, [Is].EqualTo({"100", "200"}))
         Assert.That(main.tbIDCount.Text, [Is].EqualTo("2"))
         Assert.That(main.tbSK.Text, [Is].Empty)
         Assert.That(main.btnAddItem.Enabled)
@@ -89,7 +89,7 @@ Public Class InventoryTests
         main.btnDelete.PerformClick()
         Settle(main)
         Assert.That(main.StatusBarPanel3.Text, [Is].EqualTo("Items Deleted 1"))
-        Assert.That(main.EmpNumber.Items, [Is].EqualTo({"200"}))
+        Assert.That(main.EditItem.Items, [Is].EqualTo({"200"}))
         Assert.That(main.tbIDCount.Text, [Is].EqualTo("1"))
         Assert.That(TodaysLog(), Does.Contain("Inventory Item Deleted By " & SystemInformation.UserName & ": SN#=100 Description=Hammer"))
     End Sub
@@ -121,7 +121,7 @@ Public Class InventoryTests
         Answer("Yes")
         main.btnDelete.PerformClick()
         Assert.That(main.StatusBarPanel3.Text, [Is].EqualTo("Items Deleted 0"))
-        Assert.That(main.EmpNumber.Items, [Is].EqualTo({"100"}))
+        Assert.That(main.EditItem.Items, [Is].EqualTo({"100"}))
     End Sub
 
     <Test>
@@ -238,7 +238,7 @@ Public Class InventoryTests
         main.MenuItem17.PerformClick()
         Assert.That(main.StatusBarPanel3.Text, [Is].EqualTo("File Restored Successfully"))
         main.btnclearF.PerformClick()
-        Assert.That(main.EmpNumber.Items, [Is].EqualTo({"100"}))
+        Assert.That(main.EditItem.Items, [Is].EqualTo({"100"}))
         Assert.That(TodaysLog(), Does.Contain("New Backup Copied Successfully By").And.Contain("Backup File Restored Successfully By"))
     End Sub
 

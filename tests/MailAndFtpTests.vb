@@ -134,7 +134,7 @@ Public Class MailAndFtpTests
         client.btnAddF.PerformClick()
         Assert.That(Directory.Exists(remote))
         client.tbRemote.Text = "/backups"
-        client.tbnUpload.PerformClick()
+        client.btnUpload.PerformClick()
         Assert.That(File.ReadAllBytes(Path.Combine(remote, "Data.mdb")), [Is].EqualTo(File.ReadAllBytes(Path.Combine(Folder, "Data.mdb"))))
         Answer("=backups/Data.mdb", "=backups/Old.mdb")
         client.btnRenam.PerformClick()
@@ -159,7 +159,7 @@ Public Class MailAndFtpTests
         Next
         Assert.That(Shown, [Is].EqualTo(Enumerable.Repeat("You must enter your login info", 4)))
         client.tbFTPServer.Text = "127.0.0.1"
-        client.tbnUpload.PerformClick()
+        client.btnUpload.PerformClick()
         Assert.That(Directory.GetFileSystemEntries(ftpRoot), [Is].Empty)
         Assert.That(Shown.Count, [Is].EqualTo(4))
     End Sub

@@ -58,7 +58,7 @@ Public Class ViewsTests
     <Test>
     Public Sub SuppliersAndCategorysReportsShowTheirRows()
         Dim main As Form1 = StartWithRows()
-        main.brnSuppReport.PerformClick()
+        main.btnSuppReport.PerformClick()
         Dim suppliers As Print_Report = Find(Of Print_Report)()
         Assert.That(suppliers.Text, [Is].EqualTo("Print Suppliers"))
         Assert.That(Rows(suppliers.CrystalReportViewer1.Controls.OfType(Of DataGrid)().Single(), "SupplierName"), [Is].EqualTo({"Acme", "Bolts Ltd"}))

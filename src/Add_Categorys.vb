@@ -33,7 +33,6 @@ Partial Public Class Add_Categorys
         Try
             ' The date is stored as text in MM/dd/yyyy form, not as a date value.
             tbdate.Text = Format(Now(), "MM/dd/yyyy")
-            Dim CategoryName As String = EditCategory.SelectedItem
 
             ' Text plus 1 adds numerically, so a highest ID of 3 gives the new ID 4. This relies on
             ' load_Categorys having filled the box; an empty box throws and is logged.
@@ -103,7 +102,6 @@ Partial Public Class Add_Categorys
 
     Public Sub ItemLoad()
         Dim statement As String = Nothing
-        Dim count As Integer = -1
         Dim i As Integer = 0
         Dim s As String = Nothing
         EditCategory.Items.Clear()
@@ -122,7 +120,6 @@ Partial Public Class Add_Categorys
                     s = dr(i)
                 Next
                 EditCategory.Items.Add(s)
-                count = count + 1
             End While
         Catch ex As Exception
             MessageBox.Show(vbCrLf & ex.Message(), "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)

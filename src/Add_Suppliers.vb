@@ -60,7 +60,6 @@ Public Class Add_Suppliers
     End Sub
     Public Sub ItemLoad()
         Dim query As String = Nothing
-        Dim count As Integer = -1
         Dim i As Integer = 0
         Dim s As String = Nothing
 
@@ -83,7 +82,6 @@ Public Class Add_Suppliers
                     s = reader(i)
                 Next
                 EditSupplier.Items.Add(s)
-                count += 1
             Loop
         Catch ex As Exception
             MessageBox.Show(vbCrLf & ex.Message, "Error accessing logs.", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -101,7 +99,6 @@ Public Class Add_Suppliers
             ' The box keeps the highest ID, and it is reloaded from MAX(ID) only when the insert
             ' succeeds.
             Dim NewID As Integer = CDbl(tbIDNum1.Text) + 1
-            Dim a As String = Me.EditSupplier.SelectedItem
             cn = New oledbconnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Data.mdb;")
             cn.Open()
             ' OLE DB binds "?" placeholders by position, not by name. The 14 parameters below must

@@ -85,17 +85,14 @@ Public Class FTP_Client
             Try
                 ff = New FTP.clsFTP
 
-                Dim newfolder$, newf$
-                newf = "Enter New Folder Name"
-                newfolder = InputBox(newf)  'prompt To enter New folder name
+                Dim newfolder$
+                newfolder = InputBox("Enter New Folder Name")  'prompt To enter New folder name
                 ' InputBox returns "" both for Cancel and for a blank entry, so either one stops
                 ' here before any connection is made.
                 If newfolder = "" Then
                     MsgBox("You must enter a folder name")
                     Exit Sub
                 End If
-                Dim strEdd As String
-                strEdd = newfolder
 
                 ff.RemoteHost = tbFTPServer.Text 'enter your own host name here
                 ff.RemoteUser = tbUserN.Text 'enter your own user name here
@@ -104,7 +101,7 @@ Public Class FTP_Client
 
                 ' The folder is made under the remote folder, and a refused one goes to the Catch.
                 ff.ChangeDirectory(tbRemote.Text)
-                If Not ff.CreateDirectory(strEdd) Then Throw New IOException("Unable to add the folder.")
+                If Not ff.CreateDirectory(newfolder) Then Throw New IOException("Unable to add the folder.")
                 ff.CloseConnection()
                 ' The remote folder text and the new name are joined with no separator, e.g. "/" &
                 ' "Backup" shows "/Backup".
@@ -112,7 +109,7 @@ Public Class FTP_Client
 
                 ' The file name starts with MM.dd.yyyy, so each day gets its own log file.
                 w = File.AppendText(Application.StartupPath & "\Inventory Logs\" & (Format(Now, "MM.dd.yyyy")) & " InventoryLog.txt")
-                w.WriteLine("New Folder added Successfully " & "NewFolderName=" & strEdd & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
+                w.WriteLine("New Folder added Successfully " & "NewFolderName=" & newfolder & " TimeStamp=" & Format(Now, ("hh:mm:ss:tt")))
                 w.Close()
 
 
@@ -137,9 +134,8 @@ Public Class FTP_Client
             Try
                 ff = New FTP.clsFTP
 
-                Dim oldfile$, newf$
-                newf = "Enter File Name to Delete"
-                oldfile = InputBox(newf)  'prompt To enter the file name to be deleted
+                Dim oldfile$
+                oldfile = InputBox("Enter File Name to Delete")  'prompt To enter the file name to be deleted
                 If oldfile = "" Then
                     MsgBox("You must enter a File Name to Delete")
                     Exit Sub
@@ -182,9 +178,8 @@ Public Class FTP_Client
             Try
                 ff = New FTP.clsFTP
 
-                Dim oldfolder$, newf$
-                newf = "Enter Folder Name to Delete"
-                oldfolder = InputBox(newf)  'prompt To enter the folder name to be removed
+                Dim oldfolder$
+                oldfolder = InputBox("Enter Folder Name to Delete")  'prompt To enter the folder name to be removed
                 If oldfolder = "" Then
                     MsgBox("You must enter a folder name to Delete")
                     Exit Sub
@@ -224,11 +219,9 @@ Public Class FTP_Client
             Try
                 ff = New FTP.clsFTP
 
-                Dim oldfile$, newfile$, newf1$, newf2$
-                newf1 = "Enter old File to be Renamed"
-                oldfile = InputBox(newf1)  'prompt To enter the file name to be renamed
-                newf2 = "Enter a new File name"
-                newfile = InputBox(newf2)  'prompt To enter renamed file name
+                Dim oldfile$, newfile$
+                oldfile = InputBox("Enter old File to be Renamed")  'prompt To enter the file name to be renamed
+                newfile = InputBox("Enter a new File name")  'prompt To enter renamed file name
                 ' Both prompts appear before this check, and an empty old or new name stops the
                 ' rename.
                 If oldfile = "" Or newfile = "" Then

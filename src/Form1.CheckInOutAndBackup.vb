@@ -17,7 +17,6 @@ Partial Public Class Form1
         ' Today's date in MM/dd/yyyy goes into DateStamp.
         tbdate.Text = Format$(Now(), "MM/dd/yyyy")
         Dim calculate As New mcCalc
-        Dim Plus As String = "+"
         Dim QtySold As Double
         ' An empty or "0" BarCode does not add. TotalAvailable is replaced by the QtyBox value
         ' instead.
@@ -31,7 +30,7 @@ Partial Public Class Form1
             Else
                 ' The two box texts are joined into one expression for mcCalc. QtyBox "5" and
                 ' TotalAvailable "12" pass "5+12", with the added amount first.
-                QtySold = calculate.evaluate(QtyBox.Text & Plus & TotalAvailable.Text)
+                QtySold = calculate.evaluate(QtyBox.Text & "+" & TotalAvailable.Text)
                 TotalAvailable.Text = QtySold
             End If
         End If
@@ -158,7 +157,6 @@ Partial Public Class Form1
         CheckOUTTimer.Stop()
         tbdate.Text = Format$(Now(), "MM/dd/yyyy")
         Dim calculate As New mcCalc
-        Dim Minus As String = "-"
         Dim QtySold As Double
         If BarCode.Text = "" Then
 
@@ -169,7 +167,7 @@ Partial Public Class Form1
                 ' The order is stock minus quantity: TotalAvailable "12" and QtyBox "5" pass
                 ' "12-5". With an empty or "0" BarCode nothing is subtracted, and the loaded stock
                 ' is written back unchanged.
-                QtySold = calculate.evaluate(TotalAvailable.Text & Minus & QtyBox.Text)
+                QtySold = calculate.evaluate(TotalAvailable.Text & "-" & QtyBox.Text)
                 TotalAvailable.Text = QtySold
             End If
         End If

@@ -72,7 +72,6 @@ Public Sub CategoryItems()
     Dim r As OleDbDataReader
     Dim dBcmd As OleDbCommand
     Dim i As Integer = 0
-    Dim x As Integer = -1
     Dim value1 As String = Nothing
     ' Cleared first so that a refresh replaces the list rather than appending duplicates.
     Category1.Items.Clear()
@@ -89,7 +88,6 @@ Public Sub CategoryItems()
                 value1 = CStr(r.Item(i))
             Next
             Category1.Items.Add(value1)
-            x = x + 1
         End While
     Finally
         dBcon.Close()
@@ -104,7 +102,6 @@ Public Sub SupplierItems()
         Dim r As OleDbDataReader
         Dim dBcmd As OleDbCommand
         Dim i As Integer = 0
-        Dim x As Integer = -1
         Dim value1 As String = Nothing
         Supplier1.Items.Clear()
         Dim dBcon As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Application.StartupPath & "\Data.mdb")
@@ -118,7 +115,6 @@ Public Sub SupplierItems()
                     value1 = CStr(r.Item(i))
                 Next
                 Supplier1.Items.Add(value1)
-                x = x + 1
             End While
         Finally
             dBcon.Close()

@@ -21,7 +21,6 @@ Public Class Options
     Public AutoDete, StartU As String
     Dim w As StreamWriter
     Dim r As StreamReader
-    Dim appDirectory As Directory
     Dim fileName As String
 
     Private Sub Options_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -144,7 +143,7 @@ Public Class Options
             Dim reg As Microsoft.Win32.RegistryKey
             reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey( _
                     "SOFTWARE\MICROSOFT\WINDOWS\CURRENTVERSION\RUN", True)
-            fileName = Directory.GetCurrentDirectory().ToString() & "\Inventory.exe"
+            fileName = Directory.GetCurrentDirectory() & "\Inventory.exe"
             ' GetValue returns Nothing when the value is absent, and Nothing compares equal to ""
             ' in Visual Basic. DeleteValue is therefore only called when an entry exists.
             If reg.GetValue("Inventory.exe") <> "" Then

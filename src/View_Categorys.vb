@@ -40,7 +40,7 @@ Public Class View_Categorys
             DataGrid1.DataSource = ds.Tables(0).DefaultView
             DataGrid1.HeaderFont = New Font("Verdana", 8.0F)
             count = DataGrid1.BindingContext.Item(DataGrid1.DataSource, DataGrid1.DataMember).Count()
-            DataGrid1.CaptionText = "Row Count = " & CStr(count)
+            DataGrid1.CaptionText = "Row Count = " & count
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

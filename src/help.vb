@@ -21,10 +21,10 @@ Public Class Help
     End Sub
 
     Private Sub FileListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileListBox1.SelectedIndexChanged
-        Dim count As Integer
-        count = FileListBox1.SelectedIndex
-        If count >= 0 Then
-            RichTextBox1.LoadFile(Application.StartupPath & "\Help\" & FileListBox1.Items(count))
+        Dim index As Integer
+        index = FileListBox1.SelectedIndex
+        If index >= 0 Then
+            RichTextBox1.LoadFile(Application.StartupPath & "\Help\" & FileListBox1.Items(index))
         End If
     End Sub
 

@@ -120,7 +120,7 @@ Partial Public Class Email
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim colfiles As Object, fileSystem As Object
+        Dim attachment As Object, fileSystem As Object
         Dim openFileDialog1 As OpenFileDialog = New OpenFileDialog()
         Dim sParse As cFilenameParse = New cFilenameParse
 
@@ -144,10 +144,10 @@ Partial Public Class Email
         fileSystem = CreateObject("Scripting.FileSystemObject")
         ' Only a file picked here is size-checked. A path typed into tbAttachments skips this
         ' check and is only tested for existence when sending.
-        colfiles = fileSystem.GetFile(tbAttachments.Text)
+        attachment = fileSystem.GetFile(tbAttachments.Text)
         ' An oversized file clears the path, so it cannot be sent.
-        If colfiles.Size / 1024 >= 12000 Then
-            MsgBox("Attachment exceeds 12 MB size limit: " & Format(colfiles.Size / 1024, "###,###,###") & " KB")
+        If attachment.Size / 1024 >= 12000 Then
+            MsgBox("Attachment exceeds 12 MB size limit: " & Format(attachment.Size / 1024, "###,###,###") & " KB")
             tbAttachments.Text = ""
         End If
     End Sub

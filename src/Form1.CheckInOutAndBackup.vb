@@ -17,7 +17,7 @@ Partial Public Class Form1
         ' Today's date in MM/dd/yyyy goes into DateStamp.
         tbdate.Text = Format$(Now(), "MM/dd/yyyy")
         Dim calculate As New mcCalc
-        Dim QtySold As Double
+        Dim NewTotal As Double
         ' An empty or "0" BarCode does not add. TotalAvailable is replaced by the QtyBox value
         ' instead.
         If BarCode.Text = "" Then
@@ -30,8 +30,8 @@ Partial Public Class Form1
             Else
                 ' The two box texts are joined into one expression for mcCalc. QtyBox "5" and
                 ' TotalAvailable "12" pass "5+12", with the added amount first.
-                QtySold = calculate.evaluate(QtyBox.Text & "+" & TotalAvailable.Text)
-                TotalAvailable.Text = QtySold
+                NewTotal = calculate.evaluate(QtyBox.Text & "+" & TotalAvailable.Text)
+                TotalAvailable.Text = NewTotal
             End If
         End If
         Try
@@ -157,7 +157,7 @@ Partial Public Class Form1
         CheckOUTTimer.Stop()
         tbdate.Text = Format$(Now(), "MM/dd/yyyy")
         Dim calculate As New mcCalc
-        Dim QtySold As Double
+        Dim NewTotal As Double
         If BarCode.Text = "" Then
 
         Else
@@ -167,8 +167,8 @@ Partial Public Class Form1
                 ' The order is stock minus quantity: TotalAvailable "12" and QtyBox "5" pass
                 ' "12-5". With an empty or "0" BarCode nothing is subtracted, and the loaded stock
                 ' is written back unchanged.
-                QtySold = calculate.evaluate(TotalAvailable.Text & "-" & QtyBox.Text)
-                TotalAvailable.Text = QtySold
+                NewTotal = calculate.evaluate(TotalAvailable.Text & "-" & QtyBox.Text)
+                TotalAvailable.Text = NewTotal
             End If
         End If
         Try
@@ -226,7 +226,7 @@ Partial Public Class Form1
         w.WriteLine("Item Checked OUT By " & PCUser & ": " & "SN#=" & tbSK.Text & " " & "Description=" & Description.Text & " Number OF Items Checked OUT=" & QtyBox.Text & " TimeStamp=" & Format$(Now(), "hh:mm:ss:tt"))
         w.Close()
     End Sub
-    Private Sub btnBackup_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackup.Click
+    Private Sub btnBackup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackup.Click
         Backup()
     End Sub
     Sub AddNewFolders()

@@ -495,7 +495,7 @@ End Sub
 
     Private Sub btnSuppReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuppReport.Click
         Dim P As New Print_Report
-        Dim CR As New CrystalReport3
+        Dim CR As New SuppliersReport
         P.CrystalReportViewer1.ReportSource = CR
         P.Text = "Print Suppliers"
         P.Show()
@@ -503,7 +503,7 @@ End Sub
 
     Private Sub btnCatReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCatReport.Click
         Dim P As New Print_Report
-        Dim CR2 As New CrystalReport2
+        Dim CR2 As New CategorysReport
         P.CrystalReportViewer1.ReportSource = CR2
         P.Text = "Print Categorys"
         P.Show()

@@ -57,7 +57,7 @@ Public Class View_Categorys
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
         Dim TheForm As New Print_Report
-        Dim Report As New CrystalReport2
+        Dim Report As New CategorysReport
         TheForm.CrystalReportViewer1.ReportSource = Report
 
         TheForm.Text = "Print Categorys"

@@ -46,19 +46,19 @@ Partial Public Class XML_Export
 
             Try
                 'Export the DataTable content to the XML file. 
-                Dim myCommand As New OleDbDataAdapter(Select1, _
+                Dim adapter As New OleDbDataAdapter(Select1, _
                 "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
                 Application.StartupPath & "\Data.mdb;")
                 ' OleDb binds "?" placeholders by position, not by name, so values must be added
                 ' in the same order as the "?" marks in Select1. For the export-all query the list
                 ' is empty and no parameter is added.
                 For Each paramValue As String In m_SelectParams
-                    myCommand.SelectCommand.Parameters.AddWithValue("?", paramValue)
+                    adapter.SelectCommand.Parameters.AddWithValue("?", paramValue)
                 Next
                 'Get the data from database into datatable 
-                myCommand.TableMappings.Add("Table", "inventoryItem")
+                adapter.TableMappings.Add("Table", "inventoryItem")
                 m_DataSet = New DataSet
-                myCommand.Fill(m_DataSet)
+                adapter.Fill(m_DataSet)
                 ' The name is the form caption plus today's date, in the form "XML Export
                 ' MM.dd.yyyy.xml". WriteXml replaces an existing file, so a second export on the
                 ' same day overwrites the first, whichever mode made it.
@@ -142,15 +142,15 @@ Partial Public Class XML_Export
 
             Try
                 'Export the DataTable content to the XML file. 
-                Dim myCommand As New OleDbDataAdapter(Select1, _
+                Dim adapter As New OleDbDataAdapter(Select1, _
                 "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
                 Application.StartupPath & "\Data.mdb;")
-                myCommand.SelectCommand.Parameters.AddWithValue("?", tbStartD.Text)
-                myCommand.SelectCommand.Parameters.AddWithValue("?", tbEndD.Text)
+                adapter.SelectCommand.Parameters.AddWithValue("?", tbStartD.Text)
+                adapter.SelectCommand.Parameters.AddWithValue("?", tbEndD.Text)
                 'Get the data from database into datatable 
-                myCommand.TableMappings.Add("Table", "inventoryItem")
+                adapter.TableMappings.Add("Table", "inventoryItem")
                 m_DataSet = New DataSet
-                myCommand.Fill(m_DataSet)
+                adapter.Fill(m_DataSet)
                 XMLtableWriteFilePath = strFolderPath & "\" & Me.Text & " " & Format(Now, "MM.dd.yyyy") & ".xml"
                 m_DataSet.WriteXml(XMLtableWriteFilePath)
 

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The Suppliers report: its rows come from the Suppliers table of Data.mdb.
 ''' </summary>
-Public Class CrystalReport3
+Public Class SuppliersReport
     Inherits CrystalDecisions.CrystalReports.Engine.ReportDocument
 
     Public Sub New()

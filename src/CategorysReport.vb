@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The Categorys report: its rows come from the Categorys table of Data.mdb.
 ''' </summary>
-Public Class CrystalReport2
+Public Class CategorysReport
     Inherits CrystalDecisions.CrystalReports.Engine.ReportDocument
 
     Public Sub New()

@@ -9,11 +9,6 @@ Imports FTP_NET
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Runs first at start: when Data.mdb is missing beside the program, creates it with its tables,
     ''' and the one CompanyInfo row and one Config row that their UPDATEs change. Later starts leave

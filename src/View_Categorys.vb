@@ -35,8 +35,8 @@ Public Class View_Categorys
             sql = Select1
             conn = New OleDb.OleDbConnection(connectionString)
             Dim adapter As New OleDb.OleDbDataAdapter(sql, conn)
-            ds = New DataSet("Customers")
-            adapter.Fill(ds, "Customers")
+            ds = New DataSet("Categorys")
+            adapter.Fill(ds, "Categorys")
             DataGrid1.DataSource = ds.Tables(0).DefaultView
             DataGrid1.HeaderFont = New Font("Verdana", 8.0F)
             count = DataGrid1.BindingContext.Item(DataGrid1.DataSource, DataGrid1.DataMember).Count()

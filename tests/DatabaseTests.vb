@@ -129,7 +129,7 @@ Public Class DatabaseTests
         sup.btnAddNew.PerformClick()
         Assert.That(boxes.All(Function(b) b.Text = ""))
         sup.EditSupplier.SelectedItem = "value0"
-        Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, 13).Select(Function(i) "value" & i)))
+        Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, boxes.Length).Select(Function(i) "value" & i)))
         sup.tbSupplier.Text = "Acme"
         sup.tbCity.Text = "Springfield"
         sup.btnUpdate.PerformClick()

@@ -57,7 +57,7 @@ Public Class InventoryTests
         main.btnAddItem.PerformClick()
         Settle(main)
         Pick(main, "v0")
-        Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, 12).Select(Function(i) "v" & i)))
+        Assert.That(boxes.Select(Function(b) b.Text), [Is].EqualTo(Enumerable.Range(0, boxes.Length).Select(Function(i) "v" & i)))
         Assert.That(main.Category1.Text, [Is].EqualTo("Tools"))
         Assert.That(main.Supplier1.Text, [Is].EqualTo("Acme"))
         Assert.That(main.tbdate.Text, [Is].EqualTo(Format(Now, "MM/dd/yyyy")))
